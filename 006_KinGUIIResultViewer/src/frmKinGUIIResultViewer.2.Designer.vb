@@ -1,0 +1,60 @@
+Partial Class frmKinGUIIResultViewer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents zedPlot As ZedGraph.ZedGraphControl
+    Friend WithEvents zedResidues As ZedGraph.ZedGraphControl
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiReadOutputFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tscbxShowCompounds As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ShowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraphsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResidualsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BothToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageDetailed As System.Windows.Forms.TabPage
+    Friend WithEvents rtfResultDetailed As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabPageStandard As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageOverview As System.Windows.Forms.TabPage
+    Friend WithEvents dgvSummary As System.Windows.Forms.DataGridView
+    Friend WithEvents ReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents rtfResultStd As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabPageRScript As System.Windows.Forms.TabPage
+    Friend WithEvents rtbRScript As System.Windows.Forms.RichTextBox
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMCMCGraphs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCopyToClipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents TabPageEquations As System.Windows.Forms.TabPage
+    Friend WithEvents rtfEquations As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabPageAppendix As System.Windows.Forms.TabPage
+    Friend WithEvents rtbAppendix As System.Windows.Forms.RichTextBox
+    Friend WithEvents PreferencesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TitelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFitTitle As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents XAxisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFitXAxis As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents YAxisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFitYAxis As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ResidualsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TitleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtResidualsTitle As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents XAxisToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtResidualsXAxis As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents YAxisToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtResidualsYAxis As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsmiSaveTitle2pref As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgvCompartment As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvDT50 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvChi2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvr2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvT As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class
