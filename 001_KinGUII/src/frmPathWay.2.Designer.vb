@@ -264,8 +264,8 @@ Partial Class frmPathWay
         Me.SinkD2.Location = New System.Drawing.Point(837, 466)
         Me.SinkD2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkD2.Name = "SinkD2"
-        Me.SinkD2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkD2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.XI
+        Me.SinkD2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkD2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.SinkD2.Size = New System.Drawing.Size(55, 55)
         Me.SinkD2.TabIndex = 9
         Me.SinkD2.Text = "Sink"
@@ -277,8 +277,8 @@ Partial Class frmPathWay
         CompartmentXML_Info1.Connected = False
         CompartmentXML_Info1.Kinetic = Kinetic1
         CompartmentXML_Info1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.XI
+        CompartmentXML_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.SinkD2.XML_Info = CompartmentXML_Info1
         '
         'SinkC2
@@ -383,8 +383,8 @@ Partial Class frmPathWay
         Me.SinkC2.Location = New System.Drawing.Point(607, 467)
         Me.SinkC2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkC2.Name = "SinkC2"
-        Me.SinkC2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkC2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.VIII
+        Me.SinkC2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkC2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.SinkC2.Size = New System.Drawing.Size(55, 55)
         Me.SinkC2.TabIndex = 9
         Me.SinkC2.Text = "Sink"
@@ -396,8 +396,8 @@ Partial Class frmPathWay
         CompartmentXML_Info2.Connected = False
         CompartmentXML_Info2.Kinetic = Kinetic2
         CompartmentXML_Info2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.VIII
+        CompartmentXML_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.SinkC2.XML_Info = CompartmentXML_Info2
         '
         'SinkB2
@@ -502,8 +502,8 @@ Partial Class frmPathWay
         Me.SinkB2.Location = New System.Drawing.Point(374, 466)
         Me.SinkB2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkB2.Name = "SinkB2"
-        Me.SinkB2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkB2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.V
+        Me.SinkB2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkB2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.SinkB2.Size = New System.Drawing.Size(55, 55)
         Me.SinkB2.TabIndex = 9
         Me.SinkB2.Text = "Sink"
@@ -515,8 +515,8 @@ Partial Class frmPathWay
         CompartmentXML_Info3.Connected = False
         CompartmentXML_Info3.Kinetic = Kinetic3
         CompartmentXML_Info3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.V
+        CompartmentXML_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.SinkB2.XML_Info = CompartmentXML_Info3
         '
         'SinkA2
@@ -621,8 +621,8 @@ Partial Class frmPathWay
         Me.SinkA2.Location = New System.Drawing.Point(141, 467)
         Me.SinkA2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkA2.Name = "SinkA2"
-        Me.SinkA2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkA2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.II
+        Me.SinkA2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkA2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.SinkA2.Size = New System.Drawing.Size(55, 55)
         Me.SinkA2.TabIndex = 9
         Me.SinkA2.Text = "Sink"
@@ -634,8 +634,8 @@ Partial Class frmPathWay
         CompartmentXML_Info4.Connected = False
         CompartmentXML_Info4.Kinetic = Kinetic4
         CompartmentXML_Info4.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.II
+        CompartmentXML_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.SinkA2.XML_Info = CompartmentXML_Info4
         '
         'SinkD1
@@ -740,8 +740,8 @@ Partial Class frmPathWay
         Me.SinkD1.Location = New System.Drawing.Point(837, 300)
         Me.SinkD1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkD1.Name = "SinkD1"
-        Me.SinkD1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkD1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.X
+        Me.SinkD1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkD1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.SinkD1.Size = New System.Drawing.Size(55, 55)
         Me.SinkD1.TabIndex = 9
         Me.SinkD1.Text = "Sink"
@@ -753,8 +753,8 @@ Partial Class frmPathWay
         CompartmentXML_Info5.Connected = False
         CompartmentXML_Info5.Kinetic = Kinetic5
         CompartmentXML_Info5.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.X
+        CompartmentXML_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.SinkD1.XML_Info = CompartmentXML_Info5
         '
         'SinkC1
@@ -859,8 +859,8 @@ Partial Class frmPathWay
         Me.SinkC1.Location = New System.Drawing.Point(607, 301)
         Me.SinkC1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkC1.Name = "SinkC1"
-        Me.SinkC1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkC1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.VII
+        Me.SinkC1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkC1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.SinkC1.Size = New System.Drawing.Size(55, 55)
         Me.SinkC1.TabIndex = 9
         Me.SinkC1.Text = "Sink"
@@ -872,8 +872,8 @@ Partial Class frmPathWay
         CompartmentXML_Info6.Connected = False
         CompartmentXML_Info6.Kinetic = Kinetic6
         CompartmentXML_Info6.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info6.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info6.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.VII
+        CompartmentXML_Info6.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info6.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.SinkC1.XML_Info = CompartmentXML_Info6
         '
         'SinkB1
@@ -978,8 +978,8 @@ Partial Class frmPathWay
         Me.SinkB1.Location = New System.Drawing.Point(374, 300)
         Me.SinkB1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkB1.Name = "SinkB1"
-        Me.SinkB1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkB1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.IV
+        Me.SinkB1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkB1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.SinkB1.Size = New System.Drawing.Size(55, 55)
         Me.SinkB1.TabIndex = 9
         Me.SinkB1.Text = "Sink"
@@ -991,8 +991,8 @@ Partial Class frmPathWay
         CompartmentXML_Info7.Connected = False
         CompartmentXML_Info7.Kinetic = Kinetic7
         CompartmentXML_Info7.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info7.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info7.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.IV
+        CompartmentXML_Info7.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info7.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.SinkB1.XML_Info = CompartmentXML_Info7
         '
         'SinkA1
@@ -1097,8 +1097,8 @@ Partial Class frmPathWay
         Me.SinkA1.Location = New System.Drawing.Point(141, 301)
         Me.SinkA1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkA1.Name = "SinkA1"
-        Me.SinkA1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        Me.SinkA1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.I
+        Me.SinkA1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        Me.SinkA1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.SinkA1.Size = New System.Drawing.Size(55, 55)
         Me.SinkA1.TabIndex = 9
         Me.SinkA1.Text = "Sink"
@@ -1110,31 +1110,31 @@ Partial Class frmPathWay
         CompartmentXML_Info8.Connected = False
         CompartmentXML_Info8.Kinetic = Kinetic8
         CompartmentXML_Info8.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXML_Info8.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.XVI
-        CompartmentXML_Info8.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.I
+        CompartmentXML_Info8.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        CompartmentXML_Info8.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.SinkA1.XML_Info = CompartmentXML_Info8
         '
         'KinGUIIArrow39
         '
         Me.KinGUIIArrow39.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow39.Direction = KinGUIIControls.Arrow.eArrowDirection.Down
+        Me.KinGUIIArrow39.Direction = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow39.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow39.Location = New System.Drawing.Point(759, 434)
         Me.KinGUIIArrow39.MetaboliteCompartment = Me.CmpD3
-        Me.KinGUIIArrow39.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.XII
+        Me.KinGUIIArrow39.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.KinGUIIArrow39.Name = "KinGUIIArrow39"
-        Me.KinGUIIArrow39.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Down
+        Me.KinGUIIArrow39.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow39.ParentCompartment = Me.CmpD2
-        Me.KinGUIIArrow39.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.XI
+        Me.KinGUIIArrow39.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.KinGUIIArrow39.Size = New System.Drawing.Size(26, 94)
         Me.KinGUIIArrow39.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow39.State = KinGUIIControls.KinGUIIArrow.eState.Recovered
+        Me.KinGUIIArrow39.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow39.TabIndex = 8
-        ArrowXML_Info1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.XII
-        ArrowXML_Info1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Down
-        ArrowXML_Info1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.XI
-        ArrowXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.XVII
-        ArrowXML_Info1.State = KinGUIIControls.KinGUIIArrow.eState.Recovered
+        ArrowXML_Info1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
+        ArrowXML_Info1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
+        ArrowXML_Info1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
+        ArrowXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXML_Info1.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow39.XML_Info = ArrowXML_Info1
         '
         'CmpD3

@@ -36,7 +36,7 @@ Partial Public Class frmPathWay
     ''' <summary>
     ''' Persists the user-scoped My.Settings values, such as the R path and working directory.
     ''' </summary>
-    Private Sub frmPathWay_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmPathWay_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Settings.Save()
     End Sub
 

@@ -218,8 +218,8 @@ Partial Class frmPathWay
         Me.CmpA2.Location = New System.Drawing.Point(17, 369)
         Me.CmpA2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpA2.Name = "CmpA2"
-        Me.CmpA2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleLeft
-        Me.CmpA2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        Me.CmpA2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
+        Me.CmpA2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA2.Size = New System.Drawing.Size(160, 60)
         Me.CmpA2.TabIndex = 0
         Me.CmpA2.Text = "A2"
@@ -231,31 +231,31 @@ Partial Class frmPathWay
         CompartmentXmL_Info1.Connected = False
         CompartmentXmL_Info1.Kinetic = Kinetic1
         CompartmentXmL_Info1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXmL_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleLeft
-        CompartmentXmL_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        CompartmentXmL_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
+        CompartmentXmL_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA2.XML_Info = CompartmentXmL_Info1
         '
         'KinGUIIArrow38
         '
         Me.KinGUIIArrow38.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow38.Direction = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow38.Direction = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow38.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow38.Location = New System.Drawing.Point(759, 268)
         Me.KinGUIIArrow38.MetaboliteCompartment = Me.CmpD2
-        Me.KinGUIIArrow38.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleRight
+        Me.KinGUIIArrow38.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.KinGUIIArrow38.Name = "KinGUIIArrow38"
-        Me.KinGUIIArrow38.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow38.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow38.ParentCompartment = Me.CmpD1
-        Me.KinGUIIArrow38.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopRight
+        Me.KinGUIIArrow38.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.KinGUIIArrow38.Size = New System.Drawing.Size(26, 94)
         Me.KinGUIIArrow38.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow38.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow38.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow38.TabIndex = 8
-        ArrowXmL_Info1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleRight
-        ArrowXmL_Info1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
-        ArrowXmL_Info1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopRight
-        ArrowXmL_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info1.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
+        ArrowXmL_Info1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
+        ArrowXmL_Info1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
+        ArrowXmL_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info1.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow38.XML_Info = ArrowXmL_Info1
         '
         'CmpD1
@@ -361,8 +361,8 @@ Partial Class frmPathWay
         Me.CmpD1.Location = New System.Drawing.Point(717, 203)
         Me.CmpD1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpD1.Name = "CmpD1"
-        Me.CmpD1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopRight
-        Me.CmpD1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        Me.CmpD1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
+        Me.CmpD1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpD1.Size = New System.Drawing.Size(160, 60)
         Me.CmpD1.TabIndex = 0
         Me.CmpD1.Text = "D1"
@@ -374,31 +374,31 @@ Partial Class frmPathWay
         CompartmentXmL_Info2.Connected = False
         CompartmentXmL_Info2.Kinetic = Kinetic2
         CompartmentXmL_Info2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXmL_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopRight
-        CompartmentXmL_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        CompartmentXmL_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
+        CompartmentXmL_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpD1.XML_Info = CompartmentXmL_Info2
         '
         'KinGUIIArrow33
         '
         Me.KinGUIIArrow33.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow33.Direction = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow33.Direction = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow33.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow33.Location = New System.Drawing.Point(526, 269)
         Me.KinGUIIArrow33.MetaboliteCompartment = Me.CmpC2
-        Me.KinGUIIArrow33.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
+        Me.KinGUIIArrow33.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow33.Name = "KinGUIIArrow33"
-        Me.KinGUIIArrow33.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow33.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow33.ParentCompartment = Me.CmpC1
-        Me.KinGUIIArrow33.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterRight
+        Me.KinGUIIArrow33.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow33.Size = New System.Drawing.Size(26, 94)
         Me.KinGUIIArrow33.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow33.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow33.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow33.TabIndex = 8
-        ArrowXmL_Info2.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
-        ArrowXmL_Info2.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
-        ArrowXmL_Info2.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterRight
-        ArrowXmL_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info2.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info2.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
+        ArrowXmL_Info2.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
+        ArrowXmL_Info2.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
+        ArrowXmL_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info2.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow33.XML_Info = ArrowXmL_Info2
         '
         'CmpC1
@@ -504,8 +504,8 @@ Partial Class frmPathWay
         Me.CmpC1.Location = New System.Drawing.Point(486, 203)
         Me.CmpC1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpC1.Name = "CmpC1"
-        Me.CmpC1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterRight
-        Me.CmpC1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        Me.CmpC1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
+        Me.CmpC1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpC1.Size = New System.Drawing.Size(157, 60)
         Me.CmpC1.TabIndex = 0
         Me.CmpC1.Text = "C1"
@@ -517,77 +517,77 @@ Partial Class frmPathWay
         CompartmentXmL_Info3.Connected = False
         CompartmentXmL_Info3.Kinetic = Kinetic3
         CompartmentXmL_Info3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXmL_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterRight
-        CompartmentXmL_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        CompartmentXmL_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
+        CompartmentXmL_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpC1.XML_Info = CompartmentXmL_Info3
         '
         'KinGUIIArrow37
         '
         Me.KinGUIIArrow37.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow37.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow37.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow37.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow37.Location = New System.Drawing.Point(791, 599)
         Me.KinGUIIArrow37.MetaboliteCompartment = Me.SinkD3
         Me.KinGUIIArrow37.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow37.Name = "KinGUIIArrow37"
-        Me.KinGUIIArrow37.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow37.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow37.ParentCompartment = Me.CmpD3
-        Me.KinGUIIArrow37.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomRight
+        Me.KinGUIIArrow37.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.KinGUIIArrow37.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow37.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow37.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow37.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow37.TabIndex = 5
         ArrowXmL_Info3.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info3.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info3.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomRight
-        ArrowXmL_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info3.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info3.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info3.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D3
+        ArrowXmL_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info3.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow37.XML_Info = ArrowXmL_Info3
         '
         'KinGUIIArrow32
         '
         Me.KinGUIIArrow32.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow32.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow32.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow32.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow32.Location = New System.Drawing.Point(558, 600)
         Me.KinGUIIArrow32.MetaboliteCompartment = Me.SinkC3
         Me.KinGUIIArrow32.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow32.Name = "KinGUIIArrow32"
-        Me.KinGUIIArrow32.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow32.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow32.ParentCompartment = Me.CmpC3
-        Me.KinGUIIArrow32.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomCenterRight
+        Me.KinGUIIArrow32.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.KinGUIIArrow32.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow32.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow32.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow32.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow32.TabIndex = 5
         ArrowXmL_Info4.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info4.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info4.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomCenterRight
-        ArrowXmL_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info4.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info4.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info4.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
+        ArrowXmL_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info4.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow32.XML_Info = ArrowXmL_Info4
         '
         'KinGUIIArrow20
         '
         Me.KinGUIIArrow20.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow20.Direction = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow20.Direction = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow20.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow20.Location = New System.Drawing.Point(293, 268)
         Me.KinGUIIArrow20.MetaboliteCompartment = Me.CmpB2
-        Me.KinGUIIArrow20.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterLeft
+        Me.KinGUIIArrow20.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow20.Name = "KinGUIIArrow20"
-        Me.KinGUIIArrow20.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow20.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow20.ParentCompartment = Me.CmpB1
-        Me.KinGUIIArrow20.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterLeft
+        Me.KinGUIIArrow20.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow20.Size = New System.Drawing.Size(26, 94)
         Me.KinGUIIArrow20.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow20.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow20.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow20.TabIndex = 8
-        ArrowXmL_Info5.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterLeft
-        ArrowXmL_Info5.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
-        ArrowXmL_Info5.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterLeft
-        ArrowXmL_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info5.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info5.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
+        ArrowXmL_Info5.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
+        ArrowXmL_Info5.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
+        ArrowXmL_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info5.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow20.XML_Info = ArrowXmL_Info5
         '
         'CmpB1
@@ -693,8 +693,8 @@ Partial Class frmPathWay
         Me.CmpB1.Location = New System.Drawing.Point(252, 203)
         Me.CmpB1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpB1.Name = "CmpB1"
-        Me.CmpB1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterLeft
-        Me.CmpB1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        Me.CmpB1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
+        Me.CmpB1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpB1.Size = New System.Drawing.Size(160, 60)
         Me.CmpB1.TabIndex = 0
         Me.CmpB1.Text = "B1"
@@ -706,100 +706,100 @@ Partial Class frmPathWay
         CompartmentXmL_Info4.Connected = False
         CompartmentXmL_Info4.Kinetic = Kinetic4
         CompartmentXmL_Info4.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXmL_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopCenterLeft
-        CompartmentXmL_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        CompartmentXmL_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
+        CompartmentXmL_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpB1.XML_Info = CompartmentXmL_Info4
         '
         'KinGUIIArrow19
         '
         Me.KinGUIIArrow19.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow19.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow19.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow19.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow19.Location = New System.Drawing.Point(325, 599)
         Me.KinGUIIArrow19.MetaboliteCompartment = Me.SinkB3
         Me.KinGUIIArrow19.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow19.Name = "KinGUIIArrow19"
-        Me.KinGUIIArrow19.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow19.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow19.ParentCompartment = Me.CmpB3
-        Me.KinGUIIArrow19.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomCenterLeft
+        Me.KinGUIIArrow19.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.KinGUIIArrow19.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow19.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow19.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow19.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow19.TabIndex = 5
         ArrowXmL_Info6.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info6.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info6.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomCenterLeft
-        ArrowXmL_Info6.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info6.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info6.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info6.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
+        ArrowXmL_Info6.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info6.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow19.XML_Info = ArrowXmL_Info6
         '
         'KinGUIIArrow36
         '
         Me.KinGUIIArrow36.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow36.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow36.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow36.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow36.Location = New System.Drawing.Point(791, 434)
         Me.KinGUIIArrow36.MetaboliteCompartment = Me.SinkD2
         Me.KinGUIIArrow36.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow36.Name = "KinGUIIArrow36"
-        Me.KinGUIIArrow36.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow36.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow36.ParentCompartment = Me.CmpD2
-        Me.KinGUIIArrow36.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleRight
+        Me.KinGUIIArrow36.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.KinGUIIArrow36.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow36.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow36.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow36.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow36.TabIndex = 5
         ArrowXmL_Info7.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info7.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info7.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleRight
-        ArrowXmL_Info7.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info7.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info7.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info7.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D2
+        ArrowXmL_Info7.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info7.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow36.XML_Info = ArrowXmL_Info7
         '
         'KinGUIIArrow31
         '
         Me.KinGUIIArrow31.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow31.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow31.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow31.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow31.Location = New System.Drawing.Point(558, 435)
         Me.KinGUIIArrow31.MetaboliteCompartment = Me.SinkC2
         Me.KinGUIIArrow31.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow31.Name = "KinGUIIArrow31"
-        Me.KinGUIIArrow31.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow31.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow31.ParentCompartment = Me.CmpC2
-        Me.KinGUIIArrow31.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
+        Me.KinGUIIArrow31.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow31.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow31.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow31.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow31.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow31.TabIndex = 5
         ArrowXmL_Info8.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info8.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info8.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
-        ArrowXmL_Info8.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info8.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info8.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info8.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
+        ArrowXmL_Info8.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info8.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow31.XML_Info = ArrowXmL_Info8
         '
         'KinGUIIArrow9
         '
         Me.KinGUIIArrow9.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow9.Direction = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow9.Direction = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow9.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow9.Location = New System.Drawing.Point(60, 269)
         Me.KinGUIIArrow9.MetaboliteCompartment = Me.CmpA2
-        Me.KinGUIIArrow9.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleLeft
+        Me.KinGUIIArrow9.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.KinGUIIArrow9.Name = "KinGUIIArrow9"
-        Me.KinGUIIArrow9.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
+        Me.KinGUIIArrow9.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
         Me.KinGUIIArrow9.ParentCompartment = Me.CmpA1
-        Me.KinGUIIArrow9.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopLeft
+        Me.KinGUIIArrow9.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.KinGUIIArrow9.Size = New System.Drawing.Size(26, 94)
         Me.KinGUIIArrow9.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow9.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow9.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow9.TabIndex = 8
-        ArrowXmL_Info9.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleLeft
-        ArrowXmL_Info9.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.ParentToMetab
-        ArrowXmL_Info9.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.TopLeft
-        ArrowXmL_Info9.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info9.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info9.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.A2
+        ArrowXmL_Info9.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpMid_to_DownMid
+        ArrowXmL_Info9.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
+        ArrowXmL_Info9.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info9.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow9.XML_Info = ArrowXmL_Info9
         '
         'CmpA1
@@ -905,8 +905,8 @@ Partial Class frmPathWay
         Me.CmpA1.Location = New System.Drawing.Point(17, 203)
         Me.CmpA1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpA1.Name = "CmpA1"
-        Me.CmpA1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopLeft
-        Me.CmpA1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        Me.CmpA1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
+        Me.CmpA1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA1.Size = New System.Drawing.Size(160, 60)
         Me.CmpA1.TabIndex = 0
         Me.CmpA1.Text = "A1"
@@ -918,94 +918,94 @@ Partial Class frmPathWay
         CompartmentXmL_Info5.Connected = False
         CompartmentXmL_Info5.Kinetic = Kinetic5
         CompartmentXmL_Info5.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        CompartmentXmL_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.TopLeft
-        CompartmentXmL_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
+        CompartmentXmL_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
+        CompartmentXmL_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA1.XML_Info = CompartmentXmL_Info5
         '
         'KinGUIIArrow18
         '
         Me.KinGUIIArrow18.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow18.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow18.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow18.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow18.Location = New System.Drawing.Point(325, 434)
         Me.KinGUIIArrow18.MetaboliteCompartment = Me.SinkB2
         Me.KinGUIIArrow18.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow18.Name = "KinGUIIArrow18"
-        Me.KinGUIIArrow18.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow18.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow18.ParentCompartment = Me.CmpB2
-        Me.KinGUIIArrow18.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterLeft
+        Me.KinGUIIArrow18.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow18.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow18.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow18.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow18.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow18.TabIndex = 5
         ArrowXmL_Info10.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info10.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info10.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterLeft
-        ArrowXmL_Info10.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info10.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info10.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info10.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
+        ArrowXmL_Info10.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info10.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow18.XML_Info = ArrowXmL_Info10
         '
         'KinGUIIArrow14
         '
         Me.KinGUIIArrow14.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow14.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow14.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow14.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow14.Location = New System.Drawing.Point(92, 600)
         Me.KinGUIIArrow14.MetaboliteCompartment = Me.SinkA3
         Me.KinGUIIArrow14.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow14.Name = "KinGUIIArrow14"
-        Me.KinGUIIArrow14.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow14.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow14.ParentCompartment = Me.CmpA3
-        Me.KinGUIIArrow14.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomLeft
+        Me.KinGUIIArrow14.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
         Me.KinGUIIArrow14.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow14.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow14.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow14.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow14.TabIndex = 5
         ArrowXmL_Info11.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
-        ArrowXmL_Info11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info11.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.BottomLeft
-        ArrowXmL_Info11.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info11.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info11.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
+        ArrowXmL_Info11.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info11.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow14.XML_Info = ArrowXmL_Info11
         '
         'KinGUIIArrow30
         '
         Me.KinGUIIArrow30.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow30.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow30.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow30.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow30.Location = New System.Drawing.Point(640, 434)
         Me.KinGUIIArrow30.MetaboliteCompartment = Me.CmpD3
-        Me.KinGUIIArrow30.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.BottomRight
+        Me.KinGUIIArrow30.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.KinGUIIArrow30.Name = "KinGUIIArrow30"
-        Me.KinGUIIArrow30.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow30.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow30.ParentCompartment = Me.CmpC2
-        Me.KinGUIIArrow30.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
+        Me.KinGUIIArrow30.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow30.Size = New System.Drawing.Size(113, 94)
         Me.KinGUIIArrow30.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow30.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow30.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow30.TabIndex = 5
-        ArrowXmL_Info12.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.BottomRight
-        ArrowXmL_Info12.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
-        ArrowXmL_Info12.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleCenterRight
-        ArrowXmL_Info12.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NoConn
-        ArrowXmL_Info12.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        ArrowXmL_Info12.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
+        ArrowXmL_Info12.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
+        ArrowXmL_Info12.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
+        ArrowXmL_Info12.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowXmL_Info12.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow30.XML_Info = ArrowXmL_Info12
         '
         'KinGUIIArrow12
         '
         Me.KinGUIIArrow12.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow12.Direction = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow12.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow12.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow12.Location = New System.Drawing.Point(92, 435)
         Me.KinGUIIArrow12.MetaboliteCompartment = Me.SinkA2
         Me.KinGUIIArrow12.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow12.Name = "KinGUIIArrow12"
-        Me.KinGUIIArrow12.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MetabToParent
+        Me.KinGUIIArrow12.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow12.ParentCompartment = Me.CmpA2
-        Me.KinGUIIArrow12.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.MiddleLeft
+        Me.KinGUIIArrow12.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.KinGUIIArrow12.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow12.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow12.State = KinGUIIControls.KinGUIIArrow.eState.Bilinked
+        Me.KinGUIIArrow12.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
     End Sub
 
 End Class

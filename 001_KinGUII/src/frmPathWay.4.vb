@@ -7,6 +7,18 @@ Partial Public Class frmPathWay
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Creates the board's model, settings, residue data and script list, and checks the paths.
+    ''' </summary>
+    Private Sub frmPathWay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        MyKinGUIIControls = New KinGUIIControls.KinGUIIControls
+        MySettings = New Settings.GeneralSettings
+        MyResidueData = New ResidueData.ResidueData
+        RScripts = New List(Of RScript)
+        isNetworkDeployed = My.Application.IsNetworkDeployed
+        checkPaths()
+    End Sub
+
+    ''' <summary>
     ''' Reads the .kgo result file next to a chosen R script and copies the fitted estimates into
     ''' the InitialValue of each connected compartment's kinetic parameters and formation fractions.
     ''' </summary>

@@ -12,107 +12,107 @@ Partial Class frmPathWay
         ' 
         Me.KinGUIIArrow12.TabIndex = 5
         Dim KinGUIIArrow121 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        KinGUIIArrow121.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        KinGUIIArrow121.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow121.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        KinGUIIArrow121.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow121.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
-        KinGUIIArrow121.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow121.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow121.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow121.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow12.XML_Info = KinGUIIArrow121
         ' 
         ' KinGUIIArrow17
         ' 
         Me.KinGUIIArrow17.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow17.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow17.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow17.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow17.Location = New System.Drawing.Point(410, 433)
         Me.KinGUIIArrow17.MetaboliteCompartment = Me.CmpC3
         Me.KinGUIIArrow17.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.KinGUIIArrow17.Name = "KinGUIIArrow17"
-        Me.KinGUIIArrow17.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow17.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow17.ParentCompartment = Me.CmpB2
         Me.KinGUIIArrow17.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow17.Size = New System.Drawing.Size(110, 94)
         Me.KinGUIIArrow17.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow17.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow17.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow17.TabIndex = 5
         Dim KinGUIIArrow171 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow171.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C3
-        KinGUIIArrow171.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow171.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow171.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
-        KinGUIIArrow171.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow171.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow171.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow171.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow17.XML_Info = KinGUIIArrow171
         ' 
         ' KinGUIIArrow35
         ' 
         Me.KinGUIIArrow35.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow35.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow35.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow35.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow35.Location = New System.Drawing.Point(791, 268)
         Me.KinGUIIArrow35.MetaboliteCompartment = Me.SinkD1
-        Me.KinGUIIArrow35.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
+        Me.KinGUIIArrow35.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow35.Name = "KinGUIIArrow35"
-        Me.KinGUIIArrow35.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow35.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow35.ParentCompartment = Me.CmpD1
         Me.KinGUIIArrow35.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.KinGUIIArrow35.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow35.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow35.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow35.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow35.TabIndex = 5
         Dim KinGUIIArrow351 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        KinGUIIArrow351.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        KinGUIIArrow351.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow351.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        KinGUIIArrow351.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow351.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D1
-        KinGUIIArrow351.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow351.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow351.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow351.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow35.XML_Info = KinGUIIArrow351
         ' 
         ' KinGUIIArrow29
         ' 
         Me.KinGUIIArrow29.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow29.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow29.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow29.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow29.Location = New System.Drawing.Point(558, 269)
         Me.KinGUIIArrow29.MetaboliteCompartment = Me.SinkC1
-        Me.KinGUIIArrow29.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
+        Me.KinGUIIArrow29.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow29.Name = "KinGUIIArrow29"
-        Me.KinGUIIArrow29.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow29.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow29.ParentCompartment = Me.CmpC1
         Me.KinGUIIArrow29.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow29.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow29.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow29.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow29.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow29.TabIndex = 5
         Dim KinGUIIArrow291 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        KinGUIIArrow291.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        KinGUIIArrow291.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow291.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        KinGUIIArrow291.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow291.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
-        KinGUIIArrow291.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow291.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow291.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow291.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow29.XML_Info = KinGUIIArrow291
         ' 
         ' ArrowA0Sink
         ' 
         Me.ArrowA0Sink.ArrowColor = System.Drawing.Color.Gray
-        Me.ArrowA0Sink.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.ArrowA0Sink.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.ArrowA0Sink.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.ArrowA0Sink.Location = New System.Drawing.Point(551, 68)
         Me.ArrowA0Sink.MetaboliteCompartment = Me.SinkA0
-        Me.ArrowA0Sink.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
+        Me.ArrowA0Sink.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.ArrowA0Sink.Name = "ArrowA0Sink"
-        Me.ArrowA0Sink.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.ArrowA0Sink.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.ArrowA0Sink.ParentCompartment = Me.CmpA0
         Me.ArrowA0Sink.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.ArrowA0Sink.Size = New System.Drawing.Size(78, 25)
         Me.ArrowA0Sink.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.ArrowA0Sink.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.ArrowA0Sink.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.ArrowA0Sink.TabIndex = 6
         Dim ArrowA0Sink1 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        ArrowA0Sink1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        ArrowA0Sink1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        ArrowA0Sink1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        ArrowA0Sink1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         ArrowA0Sink1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        ArrowA0Sink1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        ArrowA0Sink1.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        ArrowA0Sink1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowA0Sink1.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.ArrowA0Sink.XML_Info = ArrowA0Sink1
         ' 
         ' CmpA0
@@ -239,7 +239,7 @@ Partial Class frmPathWay
         Me.CmpA0.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.CmpA0.Name = "CmpA0"
         Me.CmpA0.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        Me.CmpA0.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
+        Me.CmpA0.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA0.Size = New System.Drawing.Size(200, 80)
         Me.CmpA0.TabIndex = 0
         Me.CmpA0.Text = "A0"
@@ -252,463 +252,463 @@ Partial Class frmPathWay
         CompartmentXML_Info1.Kinetic = CmpA0112
         CompartmentXML_Info1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         CompartmentXML_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        CompartmentXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
+        CompartmentXML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
         Me.CmpA0.XML_Info = CompartmentXML_Info1
         ' 
         ' KinGUIIArrow16
         ' 
         Me.KinGUIIArrow16.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow16.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow16.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow16.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow16.Location = New System.Drawing.Point(325, 268)
         Me.KinGUIIArrow16.MetaboliteCompartment = Me.SinkB1
-        Me.KinGUIIArrow16.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
+        Me.KinGUIIArrow16.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow16.Name = "KinGUIIArrow16"
-        Me.KinGUIIArrow16.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow16.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow16.ParentCompartment = Me.CmpB1
         Me.KinGUIIArrow16.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow16.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow16.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow16.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow16.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow16.TabIndex = 5
         Dim KinGUIIArrow161 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        KinGUIIArrow161.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        KinGUIIArrow161.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow161.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        KinGUIIArrow161.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow161.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
-        KinGUIIArrow161.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow161.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow161.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow161.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow16.XML_Info = KinGUIIArrow161
         ' 
         ' KinGUIIArrow28
         ' 
         Me.KinGUIIArrow28.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow28.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow28.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow28.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow28.Location = New System.Drawing.Point(640, 268)
         Me.KinGUIIArrow28.MetaboliteCompartment = Me.CmpD2
         Me.KinGUIIArrow28.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.KinGUIIArrow28.Name = "KinGUIIArrow28"
-        Me.KinGUIIArrow28.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow28.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow28.ParentCompartment = Me.CmpC1
         Me.KinGUIIArrow28.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow28.Size = New System.Drawing.Size(113, 94)
         Me.KinGUIIArrow28.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow28.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow28.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow28.TabIndex = 5
         Dim KinGUIIArrow281 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow281.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
-        KinGUIIArrow281.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow281.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow281.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
-        KinGUIIArrow281.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow281.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow281.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow281.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow28.XML_Info = KinGUIIArrow281
         ' 
         ' KinGUIIArrow6
         ' 
         Me.KinGUIIArrow6.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow6.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow6.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow6.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow6.Location = New System.Drawing.Point(178, 434)
         Me.KinGUIIArrow6.MetaboliteCompartment = Me.CmpB3
         Me.KinGUIIArrow6.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.KinGUIIArrow6.Name = "KinGUIIArrow6"
-        Me.KinGUIIArrow6.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow6.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow6.ParentCompartment = Me.CmpA2
         Me.KinGUIIArrow6.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.KinGUIIArrow6.Size = New System.Drawing.Size(109, 94)
         Me.KinGUIIArrow6.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow6.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow6.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow6.TabIndex = 5
         Dim KinGUIIArrow61 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow61.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B3
-        KinGUIIArrow61.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow61.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow61.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
-        KinGUIIArrow61.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow61.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow61.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow61.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow6.XML_Info = KinGUIIArrow61
         ' 
         ' KinGUIIArrow15
         ' 
         Me.KinGUIIArrow15.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow15.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow15.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow15.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow15.Location = New System.Drawing.Point(410, 267)
         Me.KinGUIIArrow15.MetaboliteCompartment = Me.CmpC2
         Me.KinGUIIArrow15.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow15.Name = "KinGUIIArrow15"
-        Me.KinGUIIArrow15.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow15.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow15.ParentCompartment = Me.CmpB1
         Me.KinGUIIArrow15.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow15.Size = New System.Drawing.Size(110, 94)
         Me.KinGUIIArrow15.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow15.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow15.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow15.TabIndex = 5
         Dim KinGUIIArrow151 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow151.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
-        KinGUIIArrow151.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow151.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow151.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
-        KinGUIIArrow151.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow151.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow151.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow151.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow15.XML_Info = KinGUIIArrow151
         ' 
         ' KinGUIIArrow10
         ' 
         Me.KinGUIIArrow10.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow10.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow10.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow10.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow10.Location = New System.Drawing.Point(92, 269)
         Me.KinGUIIArrow10.MetaboliteCompartment = Me.SinkA1
-        Me.KinGUIIArrow10.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
+        Me.KinGUIIArrow10.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.KinGUIIArrow10.Name = "KinGUIIArrow10"
-        Me.KinGUIIArrow10.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow10.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow10.ParentCompartment = Me.CmpA1
         Me.KinGUIIArrow10.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.KinGUIIArrow10.Size = New System.Drawing.Size(57, 47)
         Me.KinGUIIArrow10.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow10.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow10.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow10.TabIndex = 5
         Dim KinGUIIArrow101 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
-        KinGUIIArrow101.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Right
-        KinGUIIArrow101.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow101.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
+        KinGUIIArrow101.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow101.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
-        KinGUIIArrow101.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow101.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow101.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow101.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow10.XML_Info = KinGUIIArrow101
         ' 
         ' KinGUIIArrow11
         ' 
         Me.KinGUIIArrow11.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow11.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow11.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow11.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow11.Location = New System.Drawing.Point(178, 268)
         Me.KinGUIIArrow11.MetaboliteCompartment = Me.CmpB2
         Me.KinGUIIArrow11.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow11.Name = "KinGUIIArrow11"
-        Me.KinGUIIArrow11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow11.ParentCompartment = Me.CmpA1
         Me.KinGUIIArrow11.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.KinGUIIArrow11.Size = New System.Drawing.Size(109, 94)
         Me.KinGUIIArrow11.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow11.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow11.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow11.TabIndex = 5
         Dim KinGUIIArrow111 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow111.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
-        KinGUIIArrow111.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow111.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow111.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
-        KinGUIIArrow111.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow111.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow111.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow111.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow11.XML_Info = KinGUIIArrow111
         ' 
         ' KinGUIIArrow4
         ' 
         Me.KinGUIIArrow4.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow4.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow4.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow4.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow4.Location = New System.Drawing.Point(448, 126)
         Me.KinGUIIArrow4.MetaboliteCompartment = Me.CmpC1
         Me.KinGUIIArrow4.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow4.Name = "KinGUIIArrow4"
-        Me.KinGUIIArrow4.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow4.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow4.ParentCompartment = Me.CmpA0
         Me.KinGUIIArrow4.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.KinGUIIArrow4.Size = New System.Drawing.Size(97, 71)
         Me.KinGUIIArrow4.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow4.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow4.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow4.TabIndex = 5
         Dim KinGUIIArrow41 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow41.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C1
-        KinGUIIArrow41.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow41.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow41.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        KinGUIIArrow41.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow41.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow41.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow41.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow4.XML_Info = KinGUIIArrow41
         ' 
         ' KinGUIIArrow3
         ' 
         Me.KinGUIIArrow3.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow3.Direction = KinGUIIControls.Arrow.eArrowDirection.Left
+        Me.KinGUIIArrow3.Direction = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         Me.KinGUIIArrow3.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow3.Location = New System.Drawing.Point(345, 126)
         Me.KinGUIIArrow3.MetaboliteCompartment = Me.CmpB1
         Me.KinGUIIArrow3.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow3.Name = "KinGUIIArrow3"
-        Me.KinGUIIArrow3.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Left
+        Me.KinGUIIArrow3.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         Me.KinGUIIArrow3.ParentCompartment = Me.CmpA0
         Me.KinGUIIArrow3.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.KinGUIIArrow3.Size = New System.Drawing.Size(97, 71)
         Me.KinGUIIArrow3.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow3.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow3.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow3.TabIndex = 5
         Dim KinGUIIArrow31 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow31.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B1
-        KinGUIIArrow31.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Left
+        KinGUIIArrow31.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         KinGUIIArrow31.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        KinGUIIArrow31.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow31.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow31.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow31.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow3.XML_Info = KinGUIIArrow31
         ' 
         ' KinGUIIArrow27
         ' 
         Me.KinGUIIArrow27.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow27.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow27.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow27.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow27.Location = New System.Drawing.Point(649, 534)
         Me.KinGUIIArrow27.MetaboliteCompartment = Me.CmpD3
         Me.KinGUIIArrow27.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.KinGUIIArrow27.Name = "KinGUIIArrow27"
-        Me.KinGUIIArrow27.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow27.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow27.ParentCompartment = Me.CmpC3
         Me.KinGUIIArrow27.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.KinGUIIArrow27.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow27.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow27.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow27.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow27.TabIndex = 4
         Dim KinGUIIArrow271 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow271.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D3
-        KinGUIIArrow271.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow271.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow271.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
-        KinGUIIArrow271.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow271.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow271.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow271.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow27.XML_Info = KinGUIIArrow271
         ' 
         ' KinGUIIArrow8
         ' 
         Me.KinGUIIArrow8.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow8.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow8.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow8.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow8.Location = New System.Drawing.Point(649, 202)
         Me.KinGUIIArrow8.MetaboliteCompartment = Me.CmpD1
         Me.KinGUIIArrow8.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.KinGUIIArrow8.Name = "KinGUIIArrow8"
-        Me.KinGUIIArrow8.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow8.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow8.ParentCompartment = Me.CmpC1
         Me.KinGUIIArrow8.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow8.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow8.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow8.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow8.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow8.TabIndex = 4
         Dim KinGUIIArrow81 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow81.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D1
-        KinGUIIArrow81.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow81.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow81.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C1
-        KinGUIIArrow81.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow81.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow81.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow81.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow8.XML_Info = KinGUIIArrow81
         ' 
         ' KinGUIIArrow26
         ' 
         Me.KinGUIIArrow26.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow26.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow26.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow26.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow26.Location = New System.Drawing.Point(649, 369)
         Me.KinGUIIArrow26.MetaboliteCompartment = Me.CmpD2
         Me.KinGUIIArrow26.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
         Me.KinGUIIArrow26.Name = "KinGUIIArrow26"
-        Me.KinGUIIArrow26.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow26.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow26.ParentCompartment = Me.CmpC2
         Me.KinGUIIArrow26.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow26.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow26.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow26.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow26.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow26.TabIndex = 4
         Dim KinGUIIArrow261 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow261.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D2
-        KinGUIIArrow261.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow261.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow261.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C2
-        KinGUIIArrow261.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow261.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow261.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow261.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow26.XML_Info = KinGUIIArrow261
         ' 
         ' KinGUIIArrow25
         ' 
         Me.KinGUIIArrow25.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow25.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow25.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow25.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow25.Location = New System.Drawing.Point(416, 533)
         Me.KinGUIIArrow25.MetaboliteCompartment = Me.CmpC3
         Me.KinGUIIArrow25.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.KinGUIIArrow25.Name = "KinGUIIArrow25"
-        Me.KinGUIIArrow25.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow25.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow25.ParentCompartment = Me.CmpB3
         Me.KinGUIIArrow25.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.KinGUIIArrow25.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow25.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow25.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow25.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow25.TabIndex = 4
         Dim KinGUIIArrow251 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow251.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C3
-        KinGUIIArrow251.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow251.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow251.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
-        KinGUIIArrow251.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow251.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow251.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow251.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow25.XML_Info = KinGUIIArrow251
         ' 
         ' KinGUIIArrow24
         ' 
         Me.KinGUIIArrow24.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow24.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow24.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow24.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow24.Location = New System.Drawing.Point(416, 368)
         Me.KinGUIIArrow24.MetaboliteCompartment = Me.CmpC2
         Me.KinGUIIArrow24.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
         Me.KinGUIIArrow24.Name = "KinGUIIArrow24"
-        Me.KinGUIIArrow24.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow24.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow24.ParentCompartment = Me.CmpB2
         Me.KinGUIIArrow24.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow24.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow24.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow24.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow24.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow24.TabIndex = 4
         Dim KinGUIIArrow241 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow241.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C2
-        KinGUIIArrow241.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow241.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow241.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B2
-        KinGUIIArrow241.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow241.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow241.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow241.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow24.XML_Info = KinGUIIArrow241
         ' 
         ' KinGUIIArrow7
         ' 
         Me.KinGUIIArrow7.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow7.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow7.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow7.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow7.Location = New System.Drawing.Point(419, 203)
         Me.KinGUIIArrow7.MetaboliteCompartment = Me.CmpC1
         Me.KinGUIIArrow7.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C1
         Me.KinGUIIArrow7.Name = "KinGUIIArrow7"
-        Me.KinGUIIArrow7.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow7.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow7.ParentCompartment = Me.CmpB1
         Me.KinGUIIArrow7.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow7.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow7.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow7.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow7.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow7.TabIndex = 4
         Dim KinGUIIArrow71 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow71.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.C1
-        KinGUIIArrow71.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow71.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow71.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B1
-        KinGUIIArrow71.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow71.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow71.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow71.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow7.XML_Info = KinGUIIArrow71
         ' 
         ' KinGUIIArrow23
         ' 
         Me.KinGUIIArrow23.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow23.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow23.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow23.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow23.Location = New System.Drawing.Point(183, 533)
         Me.KinGUIIArrow23.MetaboliteCompartment = Me.CmpB3
         Me.KinGUIIArrow23.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.KinGUIIArrow23.Name = "KinGUIIArrow23"
-        Me.KinGUIIArrow23.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow23.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow23.ParentCompartment = Me.CmpA3
         Me.KinGUIIArrow23.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
         Me.KinGUIIArrow23.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow23.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow23.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow23.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow23.TabIndex = 4
         Dim KinGUIIArrow231 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow231.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B3
-        KinGUIIArrow231.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow231.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow231.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
-        KinGUIIArrow231.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow231.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow231.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow231.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow23.XML_Info = KinGUIIArrow231
         ' 
         ' KinGUIIArrow22
         ' 
         Me.KinGUIIArrow22.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow22.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow22.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow22.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow22.Location = New System.Drawing.Point(183, 369)
         Me.KinGUIIArrow22.MetaboliteCompartment = Me.CmpB2
         Me.KinGUIIArrow22.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
         Me.KinGUIIArrow22.Name = "KinGUIIArrow22"
-        Me.KinGUIIArrow22.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow22.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow22.ParentCompartment = Me.CmpA2
         Me.KinGUIIArrow22.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
         Me.KinGUIIArrow22.Size = New System.Drawing.Size(61, 60)
         Me.KinGUIIArrow22.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow22.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow22.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow22.TabIndex = 4
         Dim KinGUIIArrow221 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow221.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B2
-        KinGUIIArrow221.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow221.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow221.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A2
-        KinGUIIArrow221.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow221.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow221.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow221.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow22.XML_Info = KinGUIIArrow221
         ' 
         ' KinGUIIArrow2
         ' 
         Me.KinGUIIArrow2.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow2.Direction = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow2.Direction = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow2.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow2.Location = New System.Drawing.Point(183, 203)
         Me.KinGUIIArrow2.MetaboliteCompartment = Me.CmpB1
         Me.KinGUIIArrow2.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B1
         Me.KinGUIIArrow2.Name = "KinGUIIArrow2"
-        Me.KinGUIIArrow2.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        Me.KinGUIIArrow2.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         Me.KinGUIIArrow2.ParentCompartment = Me.CmpA1
         Me.KinGUIIArrow2.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.KinGUIIArrow2.Size = New System.Drawing.Size(63, 60)
         Me.KinGUIIArrow2.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow2.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow2.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow2.TabIndex = 4
         Dim KinGUIIArrow21 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow21.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.B1
-        KinGUIIArrow21.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Straight
+        KinGUIIArrow21.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.MidLeft_to_MidRight
         KinGUIIArrow21.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A1
-        KinGUIIArrow21.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow21.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow21.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow21.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow2.XML_Info = KinGUIIArrow21
         ' 
         ' KinGUIIArrow5
         ' 
         Me.KinGUIIArrow5.ArrowColor = System.Drawing.Color.Gray
-        Me.KinGUIIArrow5.Direction = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow5.Direction = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow5.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.KinGUIIArrow5.Location = New System.Drawing.Point(551, 93)
         Me.KinGUIIArrow5.MetaboliteCompartment = Me.CmpD1
         Me.KinGUIIArrow5.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D1
         Me.KinGUIIArrow5.Name = "KinGUIIArrow5"
-        Me.KinGUIIArrow5.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        Me.KinGUIIArrow5.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         Me.KinGUIIArrow5.ParentCompartment = Me.CmpA0
         Me.KinGUIIArrow5.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.KinGUIIArrow5.Size = New System.Drawing.Size(242, 104)
         Me.KinGUIIArrow5.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.KinGUIIArrow5.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.KinGUIIArrow5.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow5.TabIndex = 3
         Dim KinGUIIArrow51 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         KinGUIIArrow51.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.D1
-        KinGUIIArrow51.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Right
+        KinGUIIArrow51.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpLeft_to_DownRight
         KinGUIIArrow51.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        KinGUIIArrow51.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        KinGUIIArrow51.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        KinGUIIArrow51.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        KinGUIIArrow51.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.KinGUIIArrow5.XML_Info = KinGUIIArrow51
         ' 
         ' ArrowA0A1
         ' 
         Me.ArrowA0A1.ArrowColor = System.Drawing.Color.Gray
-        Me.ArrowA0A1.Direction = KinGUIIControls.Arrow.eArrowDirection.Left
+        Me.ArrowA0A1.Direction = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         Me.ArrowA0A1.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
         Me.ArrowA0A1.Location = New System.Drawing.Point(108, 93)
         Me.ArrowA0A1.MetaboliteCompartment = Me.CmpA1
         Me.ArrowA0A1.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.A1
         Me.ArrowA0A1.Name = "ArrowA0A1"
-        Me.ArrowA0A1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Left
+        Me.ArrowA0A1.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         Me.ArrowA0A1.ParentCompartment = Me.CmpA0
         Me.ArrowA0A1.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.ArrowA0A1.Size = New System.Drawing.Size(231, 104)
         Me.ArrowA0A1.StartCap = System.Drawing.Drawing2D.LineCap.Flat
-        Me.ArrowA0A1.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        Me.ArrowA0A1.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.ArrowA0A1.TabIndex = 3
         Dim ArrowA0A11 As KinGUIIControls.ArrowXML_Info = New KinGUIIControls.ArrowXML_Info
         ArrowA0A11.MetabolitePosition = KinGUIIControls.KinGUIIControls.ePosition.A1
-        ArrowA0A11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.Left
+        ArrowA0A11.Par2MetDirection = KinGUIIControls.Arrow.eArrowDirection.UpRight_to_DownLeft
         ArrowA0A11.ParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
-        ArrowA0A11.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.SinkParent_None
-        ArrowA0A11.State = KinGUIIControls.KinGUIIArrow.eState.Connected
+        ArrowA0A11.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.NotDefined
+        ArrowA0A11.State = KinGUIIControls.KinGUIIArrow.eState.NotConnected
         Me.ArrowA0A1.XML_Info = ArrowA0A11
         ' 
         ' tsmiShowchangelog

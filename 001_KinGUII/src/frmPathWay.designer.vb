@@ -530,7 +530,7 @@ Partial Class frmPathWay
         Me.SinkA0.Location = New System.Drawing.Point(635, 53)
         Me.SinkA0.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkA0.Name = "SinkA0"
-        Me.SinkA0.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        Me.SinkA0.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.SinkA0.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.SinkA0.Size = New System.Drawing.Size(55, 55)
         Me.SinkA0.TabIndex = 9
@@ -543,7 +543,7 @@ Partial Class frmPathWay
         XML_Info1.Connected = False
         XML_Info1.Kinetic = Kinetic1
         XML_Info1.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        XML_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        XML_Info1.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         XML_Info1.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A0
         Me.SinkA0.XML_Info = XML_Info1
         '
@@ -649,7 +649,7 @@ Partial Class frmPathWay
         Me.SinkD3.Location = New System.Drawing.Point(837, 631)
         Me.SinkD3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkD3.Name = "SinkD3"
-        Me.SinkD3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        Me.SinkD3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.SinkD3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.SinkD3.Size = New System.Drawing.Size(55, 55)
         Me.SinkD3.TabIndex = 9
@@ -662,7 +662,7 @@ Partial Class frmPathWay
         XML_Info2.Connected = False
         XML_Info2.Kinetic = Kinetic2
         XML_Info2.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        XML_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        XML_Info2.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         XML_Info2.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.D3
         Me.SinkD3.XML_Info = XML_Info2
         '
@@ -768,7 +768,7 @@ Partial Class frmPathWay
         Me.SinkC3.Location = New System.Drawing.Point(607, 632)
         Me.SinkC3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkC3.Name = "SinkC3"
-        Me.SinkC3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        Me.SinkC3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.SinkC3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.SinkC3.Size = New System.Drawing.Size(55, 55)
         Me.SinkC3.TabIndex = 9
@@ -781,7 +781,7 @@ Partial Class frmPathWay
         XML_Info3.Connected = False
         XML_Info3.Kinetic = Kinetic3
         XML_Info3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        XML_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        XML_Info3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         XML_Info3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.C3
         Me.SinkC3.XML_Info = XML_Info3
         '
@@ -887,7 +887,7 @@ Partial Class frmPathWay
         Me.SinkB3.Location = New System.Drawing.Point(374, 631)
         Me.SinkB3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkB3.Name = "SinkB3"
-        Me.SinkB3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        Me.SinkB3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.SinkB3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.SinkB3.Size = New System.Drawing.Size(55, 55)
         Me.SinkB3.TabIndex = 9
@@ -900,7 +900,7 @@ Partial Class frmPathWay
         XML_Info4.Connected = False
         XML_Info4.Kinetic = Kinetic4
         XML_Info4.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        XML_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        XML_Info4.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         XML_Info4.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.B3
         Me.SinkB3.XML_Info = XML_Info4
         '
@@ -1006,7 +1006,7 @@ Partial Class frmPathWay
         Me.SinkA3.Location = New System.Drawing.Point(141, 632)
         Me.SinkA3.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
         Me.SinkA3.Name = "SinkA3"
-        Me.SinkA3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        Me.SinkA3.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         Me.SinkA3.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
         Me.SinkA3.Size = New System.Drawing.Size(55, 55)
         Me.SinkA3.TabIndex = 9
@@ -1019,7 +1019,7 @@ Partial Class frmPathWay
         XML_Info5.Connected = False
         XML_Info5.Kinetic = Kinetic5
         XML_Info5.MetaboliteFFArray = New KinGUIIControls.MetaboliteFF(-1) {}
-        XML_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.none
+        XML_Info5.PathwayPosition = KinGUIIControls.KinGUIIControls.ePosition.Sink
         XML_Info5.SinkParentPosition = KinGUIIControls.KinGUIIControls.ePosition.A3
         Me.SinkA3.XML_Info = XML_Info5
         '

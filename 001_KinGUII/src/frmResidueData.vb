@@ -250,7 +250,7 @@ Public Class frmResidueData
             Console.WriteLine("Compartments : " & CResidArray.Length)
 
             'delete 1 row
-            CCommentAray = Filter(srcArray:=CCommentAray, Match:=CCommentAray.First, Include:=False, compare:=CompareMethod.Text)
+            CCommentAray = Filter(Source:=CCommentAray, Match:=CCommentAray.First, Include:=False, compare:=CompareMethod.Text)
 
 
             '3 -----------------------
@@ -524,17 +524,17 @@ Public Class frmResidueData
 
                 If ReturnComments Then
                     'get comment rows (start with CTS) and add to data List
-                    DataArray = Filter(srcArray:=SourceArray, Match:=CTS, Include:=True, compare:=CompareMethod.Text)
+                    DataArray = Filter(Source:=SourceArray, Match:=CTS, Include:=True, compare:=CompareMethod.Text)
 
                     'add to global list
                     ResidueList.AddRange(DataArray)
 
                     'create new array without commentrows (only data)
-                    SourceArray = Filter(srcArray:=SourceArray, Match:=CTS, Include:=False, compare:=CompareMethod.Text)
+                    SourceArray = Filter(Source:=SourceArray, Match:=CTS, Include:=False, compare:=CompareMethod.Text)
                 Else
 
                     'get only data  (start with CTS) 
-                    SourceArray = Filter(srcArray:=SourceArray, Match:=CTS, Include:=False, compare:=CompareMethod.Text)
+                    SourceArray = Filter(Source:=SourceArray, Match:=CTS, Include:=False, compare:=CompareMethod.Text)
 
                 End If
 

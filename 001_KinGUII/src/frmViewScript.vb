@@ -100,7 +100,7 @@ Public Class frmViewScript
         ' metabolites in the scripts.
         Dim compQuery As IEnumerable(Of KinGUIIControls.KinGUIICompartment) = _
                     frmStart.Main.Controls.OfType(Of KinGUIIControls.KinGUIICompartment)() _
-                    .Where(Function(control) control.Connected AndAlso control.PathwayPosition <> KinGUIIControls.KinGUIIControls.ePosition.NOTUSED) _
+                    .Where(Function(control) control.Connected AndAlso control.PathwayPosition <> KinGUIIControls.KinGUIIControls.ePosition.Sink) _
                     .OrderBy(Function(control) control.PathwayPosition) _
                     .Select(Function(control) control)
 
@@ -402,8 +402,8 @@ Public Class frmViewScript
         'Add fit and output path
         For Each rscr As RScript In RScriptCol
             ' Closes the mkinmod.full call on the last line. With a water/sediment/soil setting
-            ' other than NONE, it first adds the inpartri and outpartri arguments.
-            If frmStart.Main.MySettings.ProjectSettings.SwSedSoil = Settings.ProjectSettings.eSwSedSoil.NONE Then
+            ' other than Soil, it first adds the inpartri and outpartri arguments.
+            If frmStart.Main.MySettings.ProjectSettings.SwSedSoil = Settings.ProjectSettings.eSwSedSoil.Soil Then
                 rscr.RScript(rscr.RScript.Count - 1) = rscr.RScript.Last.Replace(")),", ")))")
             Else
                 rscr.RScript(rscr.RScript.Count - 1) = rscr.RScript.Last.Replace(")),", "))," & vbNewLine & _
@@ -425,7 +425,7 @@ Public Class frmViewScript
 
             With frmStart.Main.MySettings.GeneralOptimizerSettings
                 Select Case .UsedOptimizer
-                    Case Settings.eOptimizer.nls
+                    Case Settings.eOptimizer.NLLS
                         sStartComp &= " <- mkinfit.full("
                         ' The trial name and optimizer tag go in front, e.g. "Trial1 NLLS SFO
                         ' Parent". The same name is used for the .R file, the .kgo output and the
@@ -459,7 +459,7 @@ Public Class frmViewScript
                 End If
 
                 Select Case .UsedOptimizer
-                    Case Settings.eOptimizer.nls
+                    Case Settings.eOptimizer.NLLS
                         sStartComp = "NLLS"
                     Case Settings.eOptimizer.IRLS
                         sStartComp = "IRLS"

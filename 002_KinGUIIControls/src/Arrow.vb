@@ -101,12 +101,19 @@ Public Class Arrow
         End Select
     End Function
 
+    ''' <summary>
+    ''' Limits painting and clicks to a band around the line, wide enough for the arrow heads.
+    ''' </summary>
     Private Sub UpdateRegion()
         If Width <= 0 OrElse Height <= 0 Then Exit Sub
         Dim p = LinePoints()
-        Using path As New GraphicsPath, wide As New Pen(Color.Black, LineWidth * 5)
-            path.AddLine(p(0), p(1))
-            path.Widen(wide)
+        Dim dx As Single = p(1).X - p(0).X, dy As Single = p(1).Y - p(0).Y
+        Dim len As Single = CSng(Math.Sqrt(dx * dx + dy * dy))
+        If len = 0 Then Exit Sub
+        Dim nx As Single = -dy / len * LineWidth * 3, ny As Single = dx / len * LineWidth * 3
+        Using path As New GraphicsPath
+            path.AddPolygon({New PointF(p(0).X + nx, p(0).Y + ny), New PointF(p(1).X + nx, p(1).Y + ny),
+                             New PointF(p(1).X - nx, p(1).Y - ny), New PointF(p(0).X - nx, p(0).Y - ny)})
             Region = New Region(path)
         End Using
     End Sub
@@ -120,10 +127,23 @@ Public Class Arrow
         MyBase.OnPaint(e)
         Dim p = LinePoints()
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        Using myPen As New Pen(m_ArrowColor, LineWidth)
-            myPen.StartCap = If(m_DoubleArrow, LineCap.ArrowAnchor, m_StartCap)
-            myPen.EndCap = m_EndCap
+        Using myPen As New Pen(m_ArrowColor, LineWidth), myBrush As New SolidBrush(m_ArrowColor)
             e.Graphics.DrawLine(myPen, p(0), p(1))
+            If m_EndCap = LineCap.ArrowAnchor Then DrawHead(e.Graphics, myBrush, p(0), p(1))
+            If m_DoubleArrow OrElse m_StartCap = LineCap.ArrowAnchor Then DrawHead(e.Graphics, myBrush, p(1), p(0))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A filled arrow head at Tip, pointing away from FromPoint.
+    ''' </summary>
+    Private Sub DrawHead(g As Graphics, b As Brush, FromPoint As Point, Tip As Point)
+        Dim dx As Single = Tip.X - FromPoint.X, dy As Single = Tip.Y - FromPoint.Y
+        Dim len As Single = CSng(Math.Sqrt(dx * dx + dy * dy))
+        If len = 0 Then Exit Sub
+        Dim ux As Single = dx / len, uy As Single = dy / len, size As Single = LineWidth * 4
+        g.FillPolygon(b, {New PointF(Tip.X, Tip.Y),
+                          New PointF(Tip.X - ux * size - uy * size / 2, Tip.Y - uy * size + ux * size / 2),
+                          New PointF(Tip.X - ux * size + uy * size / 2, Tip.Y - uy * size - ux * size / 2)})
     End Sub
 End Class

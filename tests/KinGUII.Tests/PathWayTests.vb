@@ -1,0 +1,97 @@
+Imports Xunit
+Imports System.Reflection
+Imports KinGUIIControls
+Imports Pos = KinGUIIControls.KinGUIIControls.ePosition
+
+Public Class PathWayTests
+
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>
+    ''' A pathway board set up as when it is shown, without showing it.
+    ''' </summary>
+    Private Shared Function NewBoard() As Global.KinGUII.frmPathWay
+        Dim board As New Global.KinGUII.frmPathWay
+        GetType(Form).GetMethod("OnLoad", Hidden).Invoke(board, {EventArgs.Empty})
+        Return board
+    End Function
+
+    Private Shared Function ArrowOf(board As Form, parent As Pos, metabolite As Pos) As KinGUIIArrow
+        Return board.Controls.OfType(Of KinGUIIArrow).First(Function(a) a.ParentPosition = parent AndAlso a.MetabolitePosition = metabolite)
+    End Function
+
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Hidden).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Cmp(board As Global.KinGUII.frmPathWay, pos As Pos) As KinGUIICompartment
+        Return board.MyKinGUIIControls.getKinGUIICompartment(board, pos)
+    End Function
+
+    <Fact>
+    Public Sub ClickingAnArrowStepsThroughItsStates()
+        Using board = NewBoard()
+            Dim a0 = Cmp(board, Pos.A0), a1 = Cmp(board, Pos.A1)
+            Click(ArrowOf(board, Pos.A1, Pos.A2))
+            Dim arrow = ArrowOf(board, Pos.A0, Pos.A1)
+            Assert.Equal(KinGUIIArrow.eState.NotConnected, arrow.State)
+
+            Click(arrow)
+            Assert.Equal(KinGUIIArrow.eState.ParentToMetabolite, arrow.State)
+            Assert.Equal({"A1"}, a0.Comp_Metabolites)
+            Assert.Equal({"A0"}, a1.Comp_Parents)
+            Assert.True(a0.Connected)
+            Assert.Equal(Color.Black, arrow.ArrowColor)
+
+            Click(arrow)
+            Assert.Equal(KinGUIIArrow.eState.MetaboliteToParent, arrow.State)
+            Assert.Equal(Arrow.eArrowDirection.DownLeft_to_UpRight, arrow.Direction)
+            Assert.Empty(a0.Comp_Metabolites)
+            Assert.Equal({"A1"}, a0.Comp_Parents)
+            Assert.Equal({"A0", "A2"}, a1.Comp_Metabolites)
+
+            Click(arrow)
+            Assert.Equal(KinGUIIArrow.eState.BothDirections, arrow.State)
+            Assert.True(arrow.DoubleArrow)
+            Assert.Equal({"A1"}, a0.Comp_Metabolites)
+            Assert.Equal({"A0"}, a1.Comp_Parents)
+
+            Click(arrow)
+            Assert.Equal(KinGUIIArrow.eState.NotConnected, arrow.State)
+            Assert.Equal(Color.Gray, arrow.ArrowColor)
+            Assert.False(a0.Connected)
+            Assert.True(a1.Connected)
+            Assert.Equal({"A2"}, a1.Comp_Metabolites)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ASinkArrowFallsBackToNotConnected()
+        Using board = NewBoard()
+            Dim arrow = ArrowOf(board, Pos.A0, Pos.Sink)
+            Click(arrow)
+            Assert.Equal({"Sink"}, Cmp(board, Pos.A0).Comp_Metabolites)
+            Click(arrow)
+            Assert.Equal(KinGUIIArrow.eState.NotConnected, arrow.State)
+            Assert.Empty(Cmp(board, Pos.A0).Comp_Metabolites)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewSwitchesBetweenUsedAndAllCompartments()
+        Using board = NewBoard()
+            Click(ArrowOf(board, Pos.A0, Pos.B1))
+            Dim switch = CType(board.GetType.GetProperty("tsmiSwitchView", Hidden).GetValue(board), ToolStripMenuItem)
+            switch.PerformClick()
+            Assert.Equal("All compartments", switch.Text)
+            Assert.True(Cmp(board, Pos.B1).Enabled)
+            Assert.False(Cmp(board, Pos.C2).Enabled)
+            Assert.False(ArrowOf(board, Pos.A0, Pos.A1).Enabled)
+            switch.PerformClick()
+            Assert.Equal("Used compartments only", switch.Text)
+            Assert.True(Cmp(board, Pos.C2).Enabled)
+            Assert.True(ArrowOf(board, Pos.A0, Pos.A1).Enabled)
+        End Using
+    End Sub
+
+End Class
