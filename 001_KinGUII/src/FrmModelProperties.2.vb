@@ -327,9 +327,10 @@ Partial Public Class frmModelProperties
 
         ' Provide the input values
         Dim M0 As Double = Convert.ToDouble(Me.nudStateVarInitialValue.Value)
-        Dim NB As Double = Convert.ToDouble(Me.nudKinPar01InitialValue.Value)
-        Dim kHS As Double = Convert.ToDouble(Me.nudKinPar02InitialValue.Value)
-        Dim kHF As Double = Convert.ToDouble(Me.nudKinPar03InitialValue.Value)
+        ' The DFOP rows are k1, k2 and g (assignDFOPtoForm).
+        Dim NB As Double = Convert.ToDouble(Me.nudKinPar03InitialValue.Value)
+        Dim kHS As Double = Convert.ToDouble(Me.nudKinPar01InitialValue.Value)
+        Dim kHF As Double = Convert.ToDouble(Me.nudKinPar02InitialValue.Value)
 
         ' Clear the list
         Me.CalcGraphDataList.Clear()

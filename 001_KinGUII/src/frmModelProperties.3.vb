@@ -124,10 +124,10 @@ Partial Public Class frmModelProperties
         End If
         For Each myMFF As KinGUIIControls.MetaboliteFF In myMetFFArray
             mynum += 1
-            ' Slot controls are picked by the name suffix that equals the 1-based array position,
-            ' e.g. metabolite 2 takes the controls ending in "2".
+            ' Slot controls are picked by the slot number in their names that equals the 1-based
+            ' array position, e.g. metabolite 2 takes the controls named "...MetFF02...".
             ctrls2deal = From ctrl1 As Control In grbMetFF.Controls.OfType(Of Control)()
-                         Where ctrl1.Name.EndsWith(mynum.ToString)
+                         Where ctrl1.Name.Contains("MetFF" & mynum.ToString("00"))
                          Select ctrl1
 
             myList.Clear()

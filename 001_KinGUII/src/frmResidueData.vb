@@ -192,9 +192,8 @@ Public Class frmResidueData
 
         'set binding
         With Me.mtbCompartmentName.DataBindings
-            ' Clearing first leaves exactly one binding, pointing at the compartment now shown.
+            ' The name box is filled above and read when a position is chosen, so no binding is kept.
             .Clear()
-            .Add(New Binding("", Me.ResidueData.CompartmentResidueData(CompCounter), "CompartmentName"))
         End With
 
         ' AxisChange recalculates the axis ranges for the new points. Without it, the previous
@@ -922,6 +921,8 @@ Public Class frmResidueData
         ' Setting TopMost briefly brings the main form to the front without leaving it topmost.
         frmStart.Main.Focus()
         frmStart.Main.TopMost = False
+        ' Under Mono a modal dialog that is hidden instead of closed leaves the board disabled.
+        frmStart.Main.Enabled = True
 
         'reset from to 
         Me.Visible = False

@@ -10,7 +10,7 @@ Public Class PathWayTests
     ''' <summary>
     ''' A pathway board set up as when it is shown, without showing it.
     ''' </summary>
-    Private Shared Function NewBoard() As Global.KinGUII.frmPathWay
+    Friend Shared Function NewBoard() As Global.KinGUII.frmPathWay
         Dim board As New Global.KinGUII.frmPathWay
         GetType(Form).GetMethod("OnLoad", Hidden).Invoke(board, {EventArgs.Empty})
         Return board
@@ -24,7 +24,7 @@ Public Class PathWayTests
         GetType(Control).GetMethod("OnClick", Hidden).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    Private Shared Function Cmp(board As Global.KinGUII.frmPathWay, pos As Pos) As KinGUIICompartment
+    Friend Shared Function Cmp(board As Global.KinGUII.frmPathWay, pos As Pos) As KinGUIICompartment
         Return board.MyKinGUIIControls.getKinGUIICompartment(board, pos)
     End Function
 
@@ -81,7 +81,7 @@ Public Class PathWayTests
     Public Sub ViewSwitchesBetweenUsedAndAllCompartments()
         Using board = NewBoard()
             Click(ArrowOf(board, Pos.A0, Pos.B1))
-            Dim switch = CType(board.GetType.GetProperty("tsmiSwitchView", Hidden).GetValue(board), ToolStripMenuItem)
+            Dim switch = board.tsmiSwitchView
             switch.PerformClick()
             Assert.Equal("All compartments", switch.Text)
             Assert.True(Cmp(board, Pos.B1).Enabled)
