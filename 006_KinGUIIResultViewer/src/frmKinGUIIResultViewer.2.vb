@@ -176,8 +176,8 @@ Partial Public Class frmKinGUIIResultViewer
 
         ' A network-deployed install reports the deployment version; otherwise the assembly
         ' version is used.
-        If ApplicationDeployment.IsNetworkDeployed Then
-            VersionNumber = My.Application.Deployment.CurrentVersion.ToString & " (Network Deployed)"
+        If My.Application.IsNetworkDeployed Then
+            VersionNumber = CObj(My.Application).Deployment.CurrentVersion.ToString & " (Network Deployed)"
             isNetworkDeployed = True
         Else
             VersionNumber = My.Application.Info.Version.ToString

@@ -241,11 +241,11 @@ Partial Class frmKinGUIIResultViewer
         Me.dgvSummary.AllowUserToOrderColumns = True
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.dgvSummary.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.dgvSummary.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvSummary.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.dgvSummary.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgvSummary.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvSummary.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgvCompartment, Me.dgvDT50, Me.dgvChi2, Me.dgvr2, Me.dgvT, Me.dgvRank})
+        Me.dgvSummary.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvSummary.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvSummary.Location = New System.Drawing.Point(3, 3)
         Me.dgvSummary.Name = "dgvSummary"

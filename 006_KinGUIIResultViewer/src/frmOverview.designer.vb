@@ -132,11 +132,11 @@ Partial Class frmOverview
         Me.dgvOverview.AllowUserToOrderColumns = True
         DataGridViewCellStyle5.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.dgvOverview.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
-        Me.dgvOverview.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvOverview.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.dgvOverview.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgvOverview.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvOverview.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgvKinetic, Me.dgvOVCompartment, Me.dgvOVDT50, Me.dgvOVChi2, Me.dgvOVr2, Me.dgvOVT, Me.dgvRank})
+        Me.dgvOverview.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvOverview.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvOverview.Location = New System.Drawing.Point(0, 0)
         Me.dgvOverview.Name = "dgvOverview"
