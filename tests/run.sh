@@ -4,6 +4,8 @@
 set -eo pipefail
 cd "$(dirname "$0")/.."
 dotnet build KinGUII.sln -nologo -v q
+# The mkin stand-in that the generated R scripts load, installed into stubs/R/library.
+[ -d stubs/R/library/mkin ] || { mkdir -p stubs/R/library && R CMD INSTALL -l stubs/R/library stubs/R/Packages/mkin; }
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
 log=$(mktemp)
 status=0

@@ -381,13 +381,13 @@ Partial Public Class frmPathWay
                 ' starting the viewer.
                 If Not (frmViewScript.RScripts.Count = 0) Then
                     For Each RScript As RScript In frmViewScript.RScripts
-                        ResultFileName = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, RScript.FileName & ".r")
+                        ResultFileName = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, RScript.FileName & ".R")
                         ' A script counts as having results only when the .r file and its .kgo and
                         ' .kgg files all exist. Otherwise it is reported and left out.
                         If File.Exists(ResultFileName) AndAlso File.Exists(IO.Path.ChangeExtension(ResultFileName, "kgo")) AndAlso File.Exists(IO.Path.ChangeExtension(ResultFileName, "kgg")) Then
                             ' Each path is quoted and the list is joined with spaces, so paths
                             ' containing spaces still reach the viewer as single arguments.
-                            ResultFileNames.Add("""" & IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, RScript.FileName & ".r") & """")
+                            ResultFileNames.Add("""" & IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, RScript.FileName & ".R") & """")
                         Else
                             MsgBox("No Results found for " & ResultFileName, MsgBoxStyle.Exclamation)
                         End If

@@ -163,9 +163,9 @@ Partial Public Class frmPathWay
                                             Select Case depl
                                                 Case "M0_"
                                                     .M0.InitialValue = Double.Parse(iValue).ToString
-                                                Case "kFast_"
+                                                Case "k1_"
                                                     .kFast.InitialValue = Double.Parse(iValue).ToString
-                                                Case "kSlow_"
+                                                Case "k2_"
                                                     .kSlow.InitialValue = Double.Parse(iValue).ToString
                                                 Case "tb_"
                                                     .tb.InitialValue = Double.Parse(iValue).ToString
