@@ -49,20 +49,29 @@ mkinmod.full <- function(..., inpartri = "default", outpartri = "default") {
     }
     comps[[n]] <- cmp
   }
-  structure(list(comps = comps, pars = pars), class = "kinguimod")
+  obs <- do.call(rbind, lapply(names(comps), function(n) {
+    cmp <- comps[[n]]
+    w <- if (is.null(cmp$weight)) rep(1, length(cmp$time)) else cmp$weight
+    data.frame(time = cmp$time, variable = n, observed = as.numeric(cmp$residue),
+               weight = ifelse(is.na(w), 1, w), stringsAsFactors = FALSE)
+  }))
+  structure(list(comps = comps, pars = pars, obs = obs), class = "kinguimod")
 }
 
-# Rate of disappearance of compartment n at time t.
-kingui.rate <- function(cmp, n, p, t) {
+# Rate of disappearance of compartment n, as a function of time.
+kingui.rate <- function(cmp, n, p) {
   v <- function(x) p[[paste0(x, "_", n)]]
   switch(cmp$type,
-         SFO = v("k"),
+         SFO = { k <- v("k"); function(t) k },
          DFOP = {
-           e1 <- v("g") * exp(-v("k1") * t); e2 <- (1 - v("g")) * exp(-v("k2") * t)
-           (v("k1") * e1 + v("k2") * e2) / (e1 + e2)
+           k1 <- v("k1"); k2 <- v("k2"); g <- v("g")
+           function(t) {
+             e1 <- g * exp(-k1 * t); e2 <- (1 - g) * exp(-k2 * t)
+             (k1 * e1 + k2 * e2) / (e1 + e2)
+           }
          },
-         HS = if (t <= v("tb")) v("k1") else v("k2"),
-         FOMC = v("alpha") / (v("beta") + t))
+         HS = { k1 <- v("k1"); k2 <- v("k2"); tb <- v("tb"); function(t) if (t <= tb) k1 else k2 },
+         FOMC = { a <- v("alpha"); b <- v("beta"); function(t) a / (b + t) })
 }
 
 # All parameter values, the derived fractions included.
@@ -84,25 +93,22 @@ kingui.solve <- function(model, free, times, odesolver = "lsoda") {
   comps <- model$comps
   n <- names(comps)
   y0 <- sapply(n, function(x) p[[paste0("M0_", x)]])
+  rates <- lapply(n, function(x) kingui.rate(comps[[x]], x, p))
+  # flow[to, from]: the fraction of what leaves "from" that goes to "to".
+  flow <- matrix(0, length(n), length(n), dimnames = list(n, n))
+  for (x in n) for (to in comps[[x]]$to) flow[to, x] <- p[[paste0("f_", x, "_to_", to)]]
   deriv <- function(t, y, parms) {
-    rate <- sapply(n, function(x) kingui.rate(comps[[x]], x, p, t))
-    dy <- -rate * y
-    for (x in n) for (to in comps[[x]]$to)
-      dy[to] <- dy[to] + p[[paste0("f_", x, "_to_", to)]] * rate[x] * y[x]
-    list(dy)
+    out <- vapply(rates, function(r) r(t), 0) * y
+    list(drop(flow %*% out) - out)
   }
-  out <- deSolve::ode(y0, sort(unique(c(0, times))), deriv, NULL, method = odesolver)
+  out <- deSolve::ode(y0, sort(unique(c(0, times))), deriv, NULL, method = odesolver,
+                      rtol = 1e-10, atol = 1e-10)
   out[, c("time", n), drop = FALSE]
 }
 
 # Observed values, predictions at the sampling times, and weights, one row per data point.
 kingui.residuals <- function(model, free, odesolver, weights = NULL) {
-  obs <- do.call(rbind, lapply(names(model$comps), function(n) {
-    cmp <- model$comps[[n]]
-    w <- if (is.null(cmp$weight)) rep(1, length(cmp$time)) else cmp$weight
-    data.frame(time = cmp$time, variable = n, observed = as.numeric(cmp$residue),
-               weight = ifelse(is.na(w), 1, w), stringsAsFactors = FALSE)
-  }))
+  obs <- model$obs
   sol <- kingui.solve(model, free, obs$time, odesolver)
   obs$predicted <- sol[cbind(match(obs$time, sol[, "time"]), match(obs$variable, colnames(sol)))]
   obs$residual <- obs$observed - obs$predicted
@@ -171,7 +177,7 @@ kingui.lsfit <- function(model, ctr, weights = NULL, start = NULL) {
   df <- length(r0) - length(free)
   s2 <- sum(r0^2) / df
   cov <- tryCatch(s2 * solve(crossprod(J)), error = function(e)
-    matrix(NA, length(free), length(free)))
+    matrix(NA_real_, length(free), length(free)))
   dimnames(cov) <- list(free, free)
   list(model = model, par = r$par, cov = cov, df = df, s2 = s2, ctr = ctr,
        methods = r$method, weights = weights)
