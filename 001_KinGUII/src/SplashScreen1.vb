@@ -1,5 +1,5 @@
 ''' <summary>
-''' Splash screen shown while the program starts, and again by Help > About; a click closes it.
+''' Splash screen shown while the program starts, and again by About; a click closes it.
 ''' </summary>
 Public NotInheritable Class SplashScreen1
     Inherits System.Windows.Forms.Form
