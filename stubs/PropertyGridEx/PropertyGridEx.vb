@@ -104,18 +104,16 @@ End Class
 Public Class CustomPropertyDescriptor
     Inherits PropertyDescriptor
     Private ReadOnly Row As CustomProperty
+    ''' <summary>
+    ''' The target's property, Nothing for a whole-object row.
+    ''' </summary>
+    Private ReadOnly Info As Reflection.PropertyInfo
 
     Public Sub New(Row As CustomProperty)
         MyBase.New(Row.Category & "." & Row.Name, {New CategoryAttribute(Row.Category), New DescriptionAttribute(Row.Description), New DisplayNameAttribute(Row.Name)})
         Me.Row = Row
+        If Row.PropertyName <> "" Then Info = Row.Target.GetType.GetProperty(Row.PropertyName)
     End Sub
-
-    Private ReadOnly Property Info As Reflection.PropertyInfo
-        Get
-            If Row.PropertyName = "" Then Return Nothing
-            Return Row.Target.GetType.GetProperty(Row.PropertyName)
-        End Get
-    End Property
 
     Public Overrides ReadOnly Property ComponentType As Type
         Get

@@ -195,6 +195,12 @@ mkinfit.full <- function(model, plot = FALSE, plottitle = "", quiet = FALSE,
   kingui.fit(model, ctr, quiet = quiet)
 }
 
+# Each compartment's error variance: the mean squared residual of its observed values.
+kingui.sigma2 <- function(fit) {
+  d <- fit$data[!is.na(fit$data$observed), ]
+  pmax(tapply(d$residual^2, d$variable, mean), 1e-10)
+}
+
 # Iteratively reweighted least squares: each compartment is weighted by the inverse of its
 # residual variance until the variances change by less than the tolerance.
 IRLSkinfit.full <- function(model, plot = FALSE, plottitle = "", quiet = FALSE,
@@ -203,9 +209,7 @@ IRLSkinfit.full <- function(model, plot = FALSE, plottitle = "", quiet = FALSE,
   fit <- kingui.fit(model, ctr, quiet = quiet)
   sigma2 <- NULL
   for (i in seq_len(irls.control$maxIter)) {
-    d <- fit$data[!is.na(fit$data$observed), ]
-    new <- tapply(d$residual^2, d$variable, mean)
-    new <- pmax(new, 1e-10)
+    new <- kingui.sigma2(fit)
     done <- !is.null(sigma2) && max(abs(new - sigma2) / sigma2) < irls.control$tolerance
     sigma2 <- new
     if (done) break
@@ -223,8 +227,7 @@ mcmckinfit.full <- function(model, ctr = kingui.control(), niter = 50000,
   free <- names(fit$par)
   lower <- sapply(model$pars[free], function(x) x$lower)
   upper <- sapply(model$pars[free], function(x) x$upper)
-  d <- fit$data[!is.na(fit$data$observed), ]
-  sigma2 <- pmax(tapply(d$residual^2, d$variable, mean), 1e-10)
+  sigma2 <- kingui.sigma2(fit)
   loglik <- function(p) {
     r <- tryCatch(kingui.residuals(model, p, ctr$odesolver), error = function(e) NULL)
     if (is.null(r)) return(-Inf)
