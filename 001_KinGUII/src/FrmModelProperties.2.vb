@@ -123,6 +123,12 @@ Partial Public Class frmModelProperties
     ''' <remarks></remarks>
     ''' 
     Public Sub initForm()
+        ' Hooked before the rebinding below, so the bindings that the designer's model selection
+        ' made for the placeholder compartment are stopped when they are cleared.
+        For Each ctrl As Control In grbKinParAndStateVar.Controls.OfType(Of Control).Concat(grbMetFF.Controls.OfType(Of Control))
+            AddHandler ctrl.DataBindings.CollectionChanging, AddressOf stopClearedBindings
+        Next
+
         ' Set the title and size
         Me.Text = "KinGUII v" & My.Application.Info.Version.ToString
         Me.Height = 800

@@ -280,6 +280,19 @@ Partial Public Class frmModelProperties
     End Sub
 
     ''' <summary>
+    ''' Stops the bindings that DataBindings.Clear removes. .NET detaches them, while Mono keeps
+    ''' them listening: they would still write the model shown before into the boxes, and the boxes
+    ''' into that model.
+    ''' </summary>
+    Private Sub stopClearedBindings(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
+        If e.Action <> System.ComponentModel.CollectionChangeAction.Refresh Then Exit Sub
+        For Each myBinding As Binding In CType(sender, ControlBindingsCollection)
+            myBinding.ControlUpdateMode = ControlUpdateMode.Never
+            myBinding.DataSourceUpdateMode = DataSourceUpdateMode.Never
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Shows SFO in the shared rows: M0 in the StateVar row and k in KinPar row 1. MyCompartment
     ''' must be set before this is called.
     ''' </summary>

@@ -26,4 +26,38 @@ Public Class ModelPropertiesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OpeningAndClosingChangesOnlyWhatIsEdited()
+        Using board = PathWayTests.NewBoard()
+            Global.KinGUII.My.MyProject.Forms.frmStart.Main = board
+            board.MyKinGUIIControls.loadKinGUIIControlsFromXML(board, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Model1.xml"))
+            Dim a0 = PathWayTests.Cmp(board, Pos.A0), a1 = PathWayTests.Cmp(board, Pos.A1)
+            a0.Kinetic.SFO.Used = False
+            a0.Kinetic.DFOP.Used = True
+            a0.Kinetic.DFOP.M0.InitialValue = "101.2"
+            Dim shownM0 As Decimal
+            ' DFOP is shown first; SFO and back to DFOP, then k1 edited.
+            PathWayTests.WhenShown(Of Global.KinGUII.frmModelProperties)(
+                Sub(dlg)
+                    shownM0 = dlg.nudStateVarInitialValue.Value
+                    dlg.cbxModelSelection.SelectedIndex = 0
+                    dlg.cbxModelSelection.SelectedIndex = 1
+                    dlg.nudKinPar01InitialValue.Focus()
+                    dlg.nudKinPar01InitialValue.Value = 0.2D
+                    dlg.nudStateVarInitialValue.Focus()
+                    dlg.Close()
+                End Sub)
+            PathWayTests.Click(a0)
+            Assert.Equal(101.2D, shownM0)
+            With a0.Kinetic
+                Assert.Equal({"101.2", "0.2", "0.1", "0.1"}, {.DFOP.M0.InitialValue, .DFOP.k1.InitialValue, .SFO.M0.InitialValue, .SFO.RateConstant.InitialValue})
+            End With
+
+            ' A metabolite's fixed M0 of 0 stays.
+            PathWayTests.WhenShown(Of Global.KinGUII.frmModelProperties)(Sub(dlg) dlg.Close())
+            PathWayTests.Click(a1)
+            Assert.Equal("0", a1.Kinetic.SFO.M0.InitialValue)
+        End Using
+    End Sub
+
 End Class

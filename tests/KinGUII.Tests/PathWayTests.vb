@@ -20,8 +20,23 @@ Public Class PathWayTests
         Return board.Controls.OfType(Of KinGUIIArrow).First(Function(a) a.ParentPosition = parent AndAlso a.MetabolitePosition = metabolite)
     End Function
 
-    Private Shared Sub Click(c As Control)
+    Friend Shared Sub Click(c As Control)
         GetType(Control).GetMethod("OnClick", Hidden).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs act on the form of type T once it is visible, from a timer that ticks inside the
+    ''' modal loop that shows it, as a user acting in that form would.
+    ''' </summary>
+    Friend Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim shown = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                   If shown Is Nothing Then Exit Sub
+                                   timer.Dispose()
+                                   act(shown)
+                               End Sub
+        timer.Start()
     End Sub
 
     Friend Shared Function Cmp(board As Global.KinGUII.frmPathWay, pos As Pos) As KinGUIICompartment
