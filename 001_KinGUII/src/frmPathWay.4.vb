@@ -239,8 +239,11 @@ Partial Public Class frmPathWay
     Private Sub tsmiReassignResidueData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiReassignResidueData.Click
         Try
             ' Existing residue data is shown directly; otherwise the user may load it from a file.
+            ' Shown modal over this board as when loading: under Mono a modeless form takes no
+            ' input while the board is modal, and the dialog keeps the owner of its last
+            ' ShowDialog, a board that File > Reset Workspace has disposed.
             If Not IsNothing(frmResidueData.ResidueData.CompartmentResidueData) Then
-                frmResidueData.Visible = True
+                frmResidueData.ShowDialog(Me)
             Else
                 If MsgBox("No residue data available or model was loaded via xml" & vbCrLf & "Load residue data from file?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' A fresh ResidueData object replaces the old one before loading.

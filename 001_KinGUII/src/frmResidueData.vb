@@ -1010,6 +1010,9 @@ Public Class frmResidueData
         ' digits gives "1234567890", the "A" prefix makes "A1234567890", and the nested pass cuts
         ' it back to "A123456789". The result is at most 10 characters and never starts with a
         ' digit.
+        ' An empty box has nothing to clean. Replace returns Nothing for it, which Mono, unlike
+        ' .NET, takes as a new text, so this handler would call itself without end.
+        If mtbCompartmentName.Text = "" Then Exit Sub
         mtbCompartmentName.Text = Replace(mtbCompartmentName.Text, " ", "") 'remove whitespaces
         mtbCompartmentName.Text = Replace(mtbCompartmentName.Text, "\", "")
         If mtbCompartmentName.Text.Length > 10 Then 'to long

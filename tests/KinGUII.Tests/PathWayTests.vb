@@ -26,15 +26,25 @@ Public Class PathWayTests
 
     ''' <summary>
     ''' Runs act on the form of type T once it is visible, from a timer that ticks inside the
-    ''' modal loop that shows it, as a user acting in that form would.
+    ''' modal loop that shows it, as a user acting in that form would. If it has not shown after
+    ''' ten seconds, every open form (a message box in its place too) is closed, so the test fails
+    ''' instead of waiting.
     ''' </summary>
     Friend Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim timer As New Timer With {.Interval = 100}
+        Dim ticks As Integer = 0
         AddHandler timer.Tick, Sub()
                                    Dim shown = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                   If shown Is Nothing Then Exit Sub
+                                   ticks += 1
+                                   If shown Is Nothing AndAlso ticks < 100 Then Exit Sub
                                    timer.Dispose()
-                                   act(shown)
+                                   If shown IsNot Nothing Then
+                                       act(shown)
+                                   Else
+                                       For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                           f.Close()
+                                       Next
+                                   End If
                                End Sub
         timer.Start()
     End Sub

@@ -64,6 +64,73 @@ Public Class ResidueDataFormTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The board shown modal, as frmStart shows it, with act run in it once it shows; act closes it.
+    ''' </summary>
+    Private Shared Sub RunBoard(board As Global.KinGUII.frmPathWay, act As Action)
+        Global.KinGUII.My.MyProject.Forms.frmStart.Main = board
+        PathWayTests.WhenShown(Of Global.KinGUII.frmPathWay)(Sub(b) act())
+        board.ShowDialog()
+    End Sub
+
+    <Fact>
+    Public Sub ReassignOpensTheResidueDialogOverTheBoard()
+        Dim lines = IO.File.ReadAllLines(IO.Path.Combine(DataDir, "Residues.txt"))
+        Dim atB1 As String = Nothing
+        Using board As New Global.KinGUII.frmPathWay
+            RunBoard(board, Sub()
+                                Dim residues = Global.KinGUII.My.MyProject.Forms.frmResidueData
+                                residues.processData(lines)
+                                residues.CompCounter = 1
+                                residues.mtbCompartmentName.Text = "Met1"
+                                residues.cbxPathwayPosition.SelectedItem = "A1"
+                                ' Moved and renamed in the dialog that Data > Reassign shows.
+                                PathWayTests.WhenShown(Of Global.KinGUII.frmResidueData)(
+                                    Sub(dlg)
+                                        dlg.mtbCompartmentName.Text = ""
+                                        dlg.mtbCompartmentName.Text = "Metab"
+                                        dlg.cbxPathwayPosition.SelectedItem = "B1"
+                                        dlg.Close()
+                                    End Sub)
+                                board.tsmiReassignResidueData.PerformClick()
+                                atB1 = PathWayTests.Cmp(board, Pos.B1).CompartmentName
+                                board.Close()
+                            End Sub)
+        End Using
+        Global.KinGUII.My.MyProject.Forms.frmResidueData = Nothing
+        Assert.Equal("Metab", atB1)
+    End Sub
+
+    <Fact>
+    Public Sub ReassignWorksAfterResetWorkspace()
+        Dim lines = IO.File.ReadAllLines(IO.Path.Combine(DataDir, "Residues.txt"))
+        ' Residue data loaded and its dialog closed, then File > Reset Workspace.
+        Using board As New Global.KinGUII.frmPathWay
+            RunBoard(board, Sub()
+                                Global.KinGUII.My.MyProject.Forms.frmResidueData.processData(lines)
+                                PathWayTests.WhenShown(Of Global.KinGUII.frmResidueData)(Sub(dlg) dlg.Close())
+                                Global.KinGUII.My.MyProject.Forms.frmResidueData.ShowDialog(board)
+                                board.tsmiReset.PerformClick()
+                            End Sub)
+        End Using
+        Dim shown As Boolean
+        Using board As New Global.KinGUII.frmPathWay
+            RunBoard(board, Sub()
+                                Global.KinGUII.My.MyProject.Forms.frmResidueData.processData(lines)
+                                PathWayTests.WhenShown(Of Global.KinGUII.frmResidueData)(
+                                    Sub(dlg)
+                                        shown = dlg.Modal
+                                        dlg.Close()
+                                    End Sub)
+                                board.tsmiReassignResidueData.PerformClick()
+                                board.Close()
+                            End Sub)
+            Assert.True(shown)
+            Assert.Equal(DialogResult.Cancel, board.DialogResult)
+        End Using
+        Global.KinGUII.My.MyProject.Forms.frmResidueData = Nothing
+    End Sub
+
     <Fact>
     Public Sub ASavedModelLoadsIntoAFreshBoardAndSavesTheSame()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, "KinGUIIModel_" & Guid.NewGuid.ToString("N") & ".xml")
