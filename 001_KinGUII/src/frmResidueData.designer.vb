@@ -116,6 +116,7 @@ Partial Class frmResidueData
         Me.dgvOvervievResidues.ReadOnly = True
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Courier New", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dgvOvervievResidues.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvOvervievResidues.RowTemplate.Height = 24
         Me.dgvOvervievResidues.Size = New System.Drawing.Size(616, 322)
         Me.dgvOvervievResidues.TabIndex = 4
         '

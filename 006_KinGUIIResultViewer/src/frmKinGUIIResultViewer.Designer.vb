@@ -249,6 +249,7 @@ Partial Class frmKinGUIIResultViewer
         Me.dgvSummary.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvSummary.Location = New System.Drawing.Point(3, 3)
         Me.dgvSummary.Name = "dgvSummary"
+        Me.dgvSummary.RowTemplate.Height = 24
         Me.dgvSummary.ScrollBars = System.Windows.Forms.ScrollBars.Horizontal
         Me.dgvSummary.Size = New System.Drawing.Size(508, 591)
         Me.dgvSummary.TabIndex = 1

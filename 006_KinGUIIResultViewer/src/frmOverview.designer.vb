@@ -140,6 +140,7 @@ Partial Class frmOverview
         Me.dgvOverview.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvOverview.Location = New System.Drawing.Point(0, 0)
         Me.dgvOverview.Name = "dgvOverview"
+        Me.dgvOverview.RowTemplate.Height = 24
         Me.dgvOverview.Size = New System.Drawing.Size(576, 192)
         Me.dgvOverview.TabIndex = 3
         '
