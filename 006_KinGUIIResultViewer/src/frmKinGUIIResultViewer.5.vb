@@ -571,6 +571,14 @@ Partial Public Class frmKinGUIIResultViewer
 
     End Sub
 
+    ''' <summary>
+    ''' The overview hides itself on most machines (frmOverview_VisibleChanged). It is closed with
+    ''' the last visible viewer window, so that it no longer keeps the program running.
+    ''' </summary>
+    Private Sub frmKinGUIIResultViewer_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f IsNot Me AndAlso f.Visible) Then frmOverview.Close()
+    End Sub
+
     Private Sub tsmiReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         resetForm()
 

@@ -46,15 +46,16 @@ Public Class frmMCMCGraphs
 
     Private Sub tsmiShowDensity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiShowDensity.Click
 
-        Me.SplitContainer.Panel1Collapsed = False
-        Me.SplitContainer.Panel2Collapsed = True
+        ' pbDensity sits in Panel2 and pbCorrelation in Panel1.
+        Me.SplitContainer.Panel1Collapsed = True
+        Me.SplitContainer.Panel2Collapsed = False
 
     End Sub
 
     Private Sub tsmiShowCorrelation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiShowCorrelation.Click
 
-        Me.SplitContainer.Panel1Collapsed = True
-        Me.SplitContainer.Panel2Collapsed = False
+        Me.SplitContainer.Panel1Collapsed = False
+        Me.SplitContainer.Panel2Collapsed = True
 
     End Sub
 

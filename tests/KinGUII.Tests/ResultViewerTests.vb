@@ -37,4 +37,41 @@ Public Class ResultViewerTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheHiddenOverviewClosesWithTheLastViewer()
+        ' Two result sets: a viewer each, and the overview, which hides itself on this machine.
+        Dim second = IO.Path.Combine(IO.Path.GetTempPath, "Trial2 NLLS SFO  Parent")
+        For Each ending In {".r", ".kgo", ".kgg"}
+            IO.File.Copy(SetName & ending, second & ending, True)
+        Next
+        Dim viewer As New frmKinGUIIResultViewer(Nothing, False)
+        viewer.RFiles.AddRange({SetName & ".r", second & ".r"})
+        viewer.startshow()
+        viewer.Show()
+        Assert.Equal(2, Application.OpenForms.OfType(Of frmKinGUIIResultViewer).Count(Function(f) f.Visible))
+        For Each shown In Application.OpenForms.OfType(Of frmKinGUIIResultViewer).ToList
+            shown.Close()
+        Next
+        Assert.Empty(Application.OpenForms.OfType(Of frmOverview))
+    End Sub
+
+    <Fact>
+    Public Sub McmcMenuShowsTheChosenPlot()
+        Dim density = IO.Path.GetTempFileName, correlation = IO.Path.GetTempFileName
+        Using image As New Bitmap(2, 2)
+            image.Save(density)
+            image.Save(correlation)
+        End Using
+        Using graphs As New frmMCMCGraphs(density, correlation)
+            Dim shows = Function(plot As PictureBox) If(plot.Parent Is graphs.SplitContainer.Panel1,
+                                                        Not graphs.SplitContainer.Panel1Collapsed, Not graphs.SplitContainer.Panel2Collapsed)
+            graphs.tsmiShowDensity.PerformClick()
+            Assert.Equal({True, False}, {shows(graphs.pbDensity), shows(graphs.pbCorrelation)})
+            graphs.tsmiShowCorrelation.PerformClick()
+            Assert.Equal({False, True}, {shows(graphs.pbDensity), shows(graphs.pbCorrelation)})
+        End Using
+        IO.File.Delete(density)
+        IO.File.Delete(correlation)
+    End Sub
+
 End Class

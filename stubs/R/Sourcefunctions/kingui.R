@@ -276,7 +276,8 @@ kingui.dt <- function(cmp, n, p, x) {
 summary.kingui <- function(object, cov = TRUE, version = "", ...) {
   m <- object$model
   fx <- function(x, d = 4) formatC(x, digits = d, format = "fg", flag = "#")
-  tab <- function(df) capture.output(print(df))
+  # Each table in one block, as the viewer reads it, however many columns it has.
+  tab <- function(df) capture.output(print(df, width = 10000))
   p <- kingui.allpars(m, object$par)
   free <- names(object$par)
   fixed <- setdiff(names(m$pars), free)
