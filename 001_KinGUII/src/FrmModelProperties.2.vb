@@ -128,6 +128,14 @@ Partial Public Class frmModelProperties
         For Each ctrl As Control In grbKinParAndStateVar.Controls.OfType(Of Control).Concat(grbMetFF.Controls.OfType(Of Control))
             AddHandler ctrl.DataBindings.CollectionChanging, AddressOf stopClearedBindings
         Next
+        ' Mono raises a double-click on the inner text box of a NumericUpDown only, and .NET on the
+        ' NumericUpDown only, so the inner box hands it to the NumericUpDown's handler.
+        For Each txt As TextBox In nudStateVarInitialValue.Controls.OfType(Of TextBox)
+            AddHandler txt.DoubleClick, AddressOf setStateVarInitial21stResidueValue
+        Next
+        For Each txt As TextBox In {nudMetFF01InitialValue, nudMetFF02InitialValue, nudMetFF03InitialValue, nudMetFF04InitialValue, nudMetFF05InitialValue}.SelectMany(Function(nud) nud.Controls.OfType(Of TextBox))
+            AddHandler txt.DoubleClick, AddressOf distributeMetFFs
+        Next
 
         ' Set the title and size
         Me.Text = "KinGUII v" & My.Application.Info.Version.ToString

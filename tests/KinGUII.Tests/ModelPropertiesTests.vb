@@ -59,5 +59,34 @@ Public Class ModelPropertiesTests
             Assert.Equal("0", a1.Kinetic.SFO.M0.InitialValue)
         End Using
     End Sub
+    <Fact>
+    Public Sub DoubleClickingTheInitialValuesPresetsThem()
+        Using board = PathWayTests.NewBoard()
+            Global.KinGUII.My.MyProject.Forms.frmStart.Main = board
+            board.MyKinGUIIControls.loadKinGUIIControlsFromXML(board, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Model1.xml"))
+            Dim a0 = PathWayTests.Cmp(board, Pos.A0)
+            ' M0 takes the first residue, 100.00; A1 and the sink share the fractions, 0.5 each.
+            PathWayTests.WhenShown(Of Global.KinGUII.frmModelProperties)(
+                Sub(dlg)
+                    dlg.nudMetFF01InitialValue.Value = 0.3D
+                    DoubleClick(dlg.nudStateVarInitialValue)
+                    DoubleClick(dlg.nudMetFF01InitialValue)
+                    dlg.Close()
+                End Sub)
+            PathWayTests.Click(a0)
+            Assert.Equal({"100.00", "0.50"}, {a0.Kinetic.SFO.M0.InitialValue, a0.MetaboliteFFArray(0).InitialValue})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A double-click in the box's text, sent as the window system sends it, to the control there.
+    ''' </summary>
+    Private Shared Sub DoubleClick(nud As NumericUpDown)
+        Dim target As Control = nud.GetChildAtPoint(New Drawing.Point(5, 5))
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each msg In {&H201, &H202, &H203, &H202}
+            wndProc.Invoke(target, {Message.Create(target.Handle, msg, New IntPtr(1), New IntPtr(&H50005))})
+        Next
+    End Sub
 
 End Class
