@@ -59,6 +59,7 @@ Public Class ModelPropertiesTests
             Assert.Equal("0", a1.Kinetic.SFO.M0.InitialValue)
         End Using
     End Sub
+
     <Fact>
     Public Sub DoubleClickingTheInitialValuesPresetsThem()
         Using board = PathWayTests.NewBoard()
