@@ -198,9 +198,9 @@ Partial Public Class frmModelProperties
             tmpstring = ctrl.Name
             If ctrl.Name.Contains(SearchString) = True Then
                 myList.Add(ctrl)
-                ' At most three matching controls are taken, in the order of
-                ' grbKinParAndStateVar.Controls.
-                If myList.Count = 3 Then Exit For
+                ' At most four matching controls are taken (Fixed, InitialValue, LowerBound and
+                ' UpperBound), in the order of grbKinParAndStateVar.Controls.
+                If myList.Count = 4 Then Exit For
             End If
         Next
 

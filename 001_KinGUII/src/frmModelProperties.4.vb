@@ -559,7 +559,7 @@ Partial Public Class frmModelProperties
 #End Region
 
 #Region ".... update graph and control elements ...."
-    Private Sub tcResidueInfo_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcResidueInfo.TabIndexChanged
+    Private Sub tcResidueInfo_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcResidueInfo.SelectedIndexChanged
         ' Sets the pane title to the compartment name and rescales the axes to the current curve.
         myPane.Title.Text() = MyCompartment.CompartmentName
         myPane.AxisChange()

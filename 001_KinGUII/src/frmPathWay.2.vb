@@ -48,7 +48,7 @@ Partial Public Class frmPathWay
                     ' 0) and not an earlier result.
                     _string = {}
                     _string = IO.Directory.GetDirectories(AppParentDir)
-                    _string = Filter(_string, "WorkingDir", True)
+                    _string = _string.Where(Function(d) InStr(IO.Path.GetFileName(d), "WorkingDir") > 0).ToArray
                 Catch ex As Exception
                 End Try
                 ' Only a single match is accepted. No match or several matches leave myWorkingDir
@@ -68,9 +68,8 @@ Partial Public Class frmPathWay
                     ' taken as the R path when GetDirectories throws.
                     _string = {}
                     _string = IO.Directory.GetDirectories(AppParentDir)
-                    ' Filter matches the substring anywhere in the full path, including the
-                    ' AppParentDir part, not only the folder name.
-                    _string = Filter(_string, "R-", True)
+                    ' Only the folder name is matched, not the AppParentDir part of the path.
+                    _string = _string.Where(Function(d) InStr(IO.Path.GetFileName(d), "R-") > 0).ToArray
                 Catch ex As Exception
                 End Try
                 ' As above, exactly one "R-" folder must exist. With two R versions side by side,
@@ -167,12 +166,12 @@ Partial Public Class frmPathWay
             _kinGUIIinfo = MyKinGUIIControls.loadKinGUIIControlsFromXML(Me, _filename)
             tsStatusLabel.ForeColor = Color.Black
             tsStatusLabel.Text = "Load KinGUII model from '" & _filename & "'"
+            ' Only a loaded model replaces the settings; a failed load keeps the current ones.
+            MySettings = _kinGUIIinfo.Settings
         Catch ex As Exception
             tsStatusLabel.ForeColor = Color.Red
             tsStatusLabel.Text = ex.Message
         End Try
-        ' This runs whether or not the load succeeded.
-        MySettings = _kinGUIIinfo.Settings
     End Sub
 
     ''' <summary>
@@ -214,6 +213,7 @@ Partial Public Class frmPathWay
 
         Dim frm As New frmModelProperties(_sender)
         frm.ShowDialog()
+        frm.Dispose()
         Me.Focus()
 
     End Sub

@@ -316,8 +316,8 @@ Partial Public Class frmPathWay
                 .Add(ScriptFile.Substring(0, 1) & ":")
                 .Add("cd " & System.IO.Path.GetDirectoryName(ScriptFile))
                 ' Script file names are stored without extension, so ".R" is appended. Quotes keep
-                ' names with spaces as one argument.
-                .Add(RCMD & " """ & RScriptFile.FileName & ".R""")
+                ' the R path and names with spaces as one argument each.
+                .Add("""" & RCMD & """ """ & RScriptFile.FileName & ".R""")
                 .Add("Pause")
             End With
         Next

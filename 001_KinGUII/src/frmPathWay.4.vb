@@ -77,11 +77,11 @@ Partial Public Class frmPathWay
                                     Where control.Connected AndAlso control.CompartmentName = ff Order By control.PathwayPosition Select control
 
                         ' Only a single connected compartment with that name sets
-                        ' targetCompartment.
+                        ' targetCompartment; any other row is skipped.
                         If myCompartments.Count = 0 Then
-                            Exit Try
+                            Continue For
                         ElseIf myCompartments.Count > 1 Then
-                            Exit Try
+                            Continue For
                         Else
                             targetCompartment = myCompartments.First
                         End If
@@ -212,7 +212,7 @@ Partial Public Class frmPathWay
         Dim Entry As String
         Dim Chapter As New List(Of String)
         Entry = ""
-        Dim StartPos As Integer = 0
+        Dim StartPos As Integer = -1
         For i = 0 To TargetArray.Length - 1
             Entry = TargetArray(i)
             If Entry.Contains(StartString) Then
@@ -220,7 +220,7 @@ Partial Public Class frmPathWay
                 Exit For
             End If
         Next
-        If StartPos = Offset Then
+        If StartPos = -1 Then
             Return Chapter
         Else
             For j = StartPos To TargetArray.Length - 1

@@ -104,7 +104,11 @@ Public Class frmResidueData
 
             Try
                 'data available, process it 
+                Dim previousData = Me.ResidueData.CompartmentResidueData
                 processData(Me.ResidueData.FileArray)
+                ' processData keeps the previous compartments when it stops early, e.g. when the
+                ' user declines the NA fill, so that counts as a failed load.
+                If Me.ResidueData.CompartmentResidueData Is previousData Then Throw New Exception
             Catch ex As Exception
                 Me.tsStatus.Text = "Error during parse process data!!!"
                 Return False
@@ -235,7 +239,7 @@ Public Class frmResidueData
         ' The same rows, split the other way: every row containing an indicator is stored in the
         ' project settings as the comments.
         My.Forms.frmStart.Main.MySettings.ProjectSettings.Comments = filterSourceArray(ResidueData.CommentString, FileArray, True)
-        Console.WriteLine("array with " & CCommentAray.Length & " rows")
+        Console.WriteLine("array with " & CCommentAray?.Length & " rows")
 
         If IsNothing(CCommentAray) Then
             Exit Sub
@@ -314,8 +318,9 @@ Public Class frmResidueData
 
                             ' After splitting with StringSplitOptions.None, each empty field
                             ' between delimiters becomes "NA". With a comma delimiter, "2,,5"
-                            ' becomes {"2","NA","5"}. A row that simply has fewer delimiters stays
-                            ' short.
+                            ' becomes {"2","NA","5"}. A row that simply has fewer delimiters is
+                            ' padded to the header's columns first.
+                            If TempArray.Length < CResidArray.Length + 1 Then ReDim Preserve TempArray(CResidArray.Length)
                             For Index As Integer = 0 To TempArray.Count - 1
                                 If TempArray(Index) = "" Then
                                     TempArray(Index) = "NA"
@@ -805,10 +810,8 @@ Public Class frmResidueData
                     Next
 
                     If Not Found Then
-                        ' End stops the whole application at once, without raising any FormClosing
-                        ' handler.
+                        ' The compartment keeps its data, and the others are still reassigned.
                         MsgBox("Cant find dataset for " & RDF.NameFromFile, MsgBoxStyle.Exclamation)
-                        End
                     Else
                         ' Found is reset for the next compartment, since it is declared once
                         ' outside the loop.

@@ -44,6 +44,8 @@ Public Class frmSettings
     Public Sub initSystemPaths()
         ' These rows edit My.Settings directly; PropertyValueChanged mirrors them into the main
         ' settings by label.
+        ' The saved R folder is mirrored first, so that a cancelled folder picker keeps it.
+        If IO.Directory.Exists(My.Settings.myRPath) Then frmStart.Main.MySettings.RPaths.RPath = My.Settings.myRPath
         AddProperty2PGrid(My.Settings, "myRPath", PGridSettings, "System Paths", "Path to R", "Path to R , looks like 'R-x.xx.x'" & vbCrLf & "enter '?' for Directory browse dialog", True, False, True, eBowserStyle.FileAndFolder)
         AddProperty2PGrid(My.Settings, "myWorkingDir", PGridSettings, "System Paths", "Working directory", "Working directory" & vbCrLf & "enter '?' for Directory browse dialog", True, False, True, eBowserStyle.FileAndFolder)
     End Sub

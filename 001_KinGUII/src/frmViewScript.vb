@@ -158,7 +158,7 @@ Public Class frmViewScript
             .Add("# Trial           : " & frmStart.Main.MySettings.ProjectSettings.TrialName)
             .Add("# Target path     : " & frmStart.Main.MySettings.ProjectSettings.TrialPath)
             .Add("# Created         : on " & Format(Now, "dd MMM yyyy"))
-            .Add("#                   at " & Format(Now, "hh:mm"))
+            .Add("#                   at " & Format(Now, "HH:mm"))
             .Add("#                   by " & System.Environment.UserName.ToString & " on " & My.Computer.Name & "(" & System.Environment.ProcessorCount & "CPUs)")
             .Add("# KinGUII version : " & My.Application.Info.Version.ToString)
             .Add("# Comments        : ")
@@ -444,7 +444,7 @@ Public Class frmViewScript
                 If .UsedOptimizer <> Settings.eOptimizer.MCMC Then
                     rscr.RScript.Add("               plot      = " & IIf(.plot, "TRUE,", "FALSE,"))
                     If .plottitle <> "" Then
-                        rscr.RScript.Add("               plottitle = '" & .plottitle & "',")
+                        rscr.RScript.Add("               plottitle = '" & Replace(.plottitle, "'", "\'") & "',")
                     End If
                     rscr.RScript.Add("               quiet     = " & IIf(.quiet, "TRUE", "FALSE") & ",")
                     rscr.RScript.Add("               ctr       = kingui.control(")
@@ -538,7 +538,7 @@ Public Class frmViewScript
     ''' <summary>
     ''' Scripts are rebuilt from the pathway and settings, not taken from the tabs, so edits in the
     ''' tabs are not saved. Errors are raised as ArgumentException so the batch handler stops before
-    ''' writing a batch file.
+    ''' writing a batch file; a click on the menu item stops after the message.
     ''' </summary>
     Public Sub tsmiSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSaveScripts.Click
         Dim fSet As New frmSettings
@@ -550,11 +550,12 @@ Public Class frmViewScript
                 Throw New ArgumentException
             End If
         Catch ex As Exception
+            If sender Is tsmiSaveScripts Then Exit Sub
             Throw New ArgumentException
         End Try
 
         RScripts = createRScriptMain()
-        If IsNothing(RScripts) Then Exit Sub
+        If IsNothing(RScripts) OrElse RScripts.Count = 0 Then Exit Sub
         For Each rscr As RScript In RScripts
             sTempfolder = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, rscr.FileName & ".R")
             Try
@@ -563,6 +564,7 @@ Public Class frmViewScript
                 stlblViewScript.Text = sTempfolder
             Catch ex As Exception
                 MsgBox("Error writing script" & vbNewLine & sTempfolder & vbNewLine & ex.Message)
+                If sender Is tsmiSaveScripts Then Exit Sub
                 Throw New ArgumentException
             End Try
         Next
@@ -614,15 +616,15 @@ Public Class frmViewScript
             End If
         End If
 
-        If IsNothing(RScripts) Then Exit Sub
+        If IsNothing(RScripts) OrElse RScripts.Count = 0 Then Exit Sub
         For Each RScr As RScript In RScripts
             With BatchScript
                 ' cmd's cd does not switch drives, so the drive letter line comes first. It takes
                 ' the first character of the trial path, so a drive-letter path is expected.
                 .Add(sTempfolder.Substring(0, 1) + ":")
                 .Add("cd " + IO.Path.GetDirectoryName(sTempfolder))
-                ' Quoted because the file names contain spaces.
-                .Add(sRpath & " " & Chr(34) & RScr.FileName & ".R" & Chr(34))
+                ' Quoted because the R path and the file names may contain spaces.
+                .Add(Chr(34) & sRpath & Chr(34) & " " & Chr(34) & RScr.FileName & ".R" & Chr(34))
             End With
         Next
         ' Keeps the console open to read the R output.

@@ -21,6 +21,7 @@ Public Class ArrowXML_Info
         With XML_Info
             Me.ParentPosition = .ParentPosition
             Me.MetabolitePosition = .MetabolitePosition
+            Me.SinkParentPosition = .SinkParentPosition
             Me.State = .State
             Me.Par2MetDirection = .Par2MetDirection
         End With

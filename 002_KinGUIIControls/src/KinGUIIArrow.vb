@@ -219,6 +219,7 @@ Public Class KinGUIIArrow
             ParentCompartment.BackColor = Color.WhiteSmoke
             ParentCompartment.ForeColor = Color.Gray
         Else
+            ParentCompartment.ForeColor = Color.Black
             If ParentCompartment.Comp_Metabolites.Count = 0 Then
                 ParentCompartment.BackColor = Color.Orange
             Else

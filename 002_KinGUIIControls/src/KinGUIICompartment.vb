@@ -216,12 +216,13 @@ Public Class KinGUIICompartment
                     myFirst = True
                     Continue For
                 End If
-                ' Sink circles are excluded because they carry a SinkParentPosition. First
-                ' requires a matching compartment on the form.
+                ' Sink circles are excluded because they carry a SinkParentPosition. A position
+                ' with no matching compartment on the form gets no formation fraction.
                 mycontrol = myForm.Controls.OfType(Of KinGUIICompartment).Where(Function(control) CType(control.PathwayPosition, ePosition).ToString = strName) _
                                               .Where(Function(control) control.SinkParentPosition = ePosition.NotDefined) _
                                                 .Select(Function(control) DirectCast(control, KinGUIICompartment))
-                myCompartment = mycontrol.First
+                myCompartment = mycontrol.FirstOrDefault
+                If IsNothing(myCompartment) Then Continue For
 
 
                 Hitlist.Add(New MetaboliteFF(myCompartment.PathwayPosition, myCompartment.CompartmentName))
@@ -257,7 +258,7 @@ Public Class KinGUIICompartment
     <DebuggerStepThrough()> _
     Private Sub DrawSink(ByVal Graphs As Graphics)
         Dim myColor As New Color
-        Dim myTextBrush As Brush = New SolidBrush(myColor)
+        Dim myTextBrush As Brush
         Dim strFormat As New StringFormat With {.Alignment = StringAlignment.Center,
                                                 .LineAlignment = StringAlignment.Center}
 

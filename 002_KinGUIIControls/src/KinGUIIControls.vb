@@ -360,9 +360,8 @@ Public Class KinGUIIControls
 
         End If
 
-        ' First throws InvalidOperationException when nothing matches, so this returns a
-        ' compartment or throws.
-        Return lstCompartment.First
+        ' Nothing when no compartment matches.
+        Return lstCompartment.FirstOrDefault
 
     End Function
 
@@ -446,10 +445,10 @@ Public Class KinGUIIControls
 
             Dim mySerializer As New XmlSerializer(ClassType)
             ' StreamWriter overwrites an existing file at this path.
-            Dim myStreamWriter As New StreamWriter(XMLFileName)
-            mySerializer.Serialize(myStreamWriter, Class2Save)
-
-            myStreamWriter.Close()
+            ' Using closes the file also when Serialize throws.
+            Using myStreamWriter As New StreamWriter(XMLFileName)
+                mySerializer.Serialize(myStreamWriter, Class2Save)
+            End Using
 
         Catch ex As Exception
 
@@ -478,16 +477,17 @@ Public Class KinGUIIControls
             Dim mySerializer As New XmlSerializer(ClassType)
             ' FileMode.Open requires the file to exist. A missing file throws here and is rethrown
             ' below.
-            Dim myFileStream As New FileStream(XMLFileName, FileMode.Open)
-            ' DTD processing is prohibited and no resolver is set. A file containing a DOCTYPE
-            ' fails to load, and no external resources are fetched.
-            Dim myReader As XmlReader = XmlReader.Create(myFileStream, _
-                                                         New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Prohibit, _
-                                                                                     .XmlResolver = Nothing})
+            ' Using closes the file also when Deserialize throws.
+            Using myFileStream As New FileStream(XMLFileName, FileMode.Open)
+                ' DTD processing is prohibited and no resolver is set. A file containing a DOCTYPE
+                ' fails to load, and no external resources are fetched.
+                Dim myReader As XmlReader = XmlReader.Create(myFileStream, _
+                                                             New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Prohibit, _
+                                                                                         .XmlResolver = Nothing})
 
-            obj = mySerializer.Deserialize(myReader)
-            myReader.Close()
-            myFileStream.Close()
+                obj = mySerializer.Deserialize(myReader)
+                myReader.Close()
+            End Using
 
             Return obj
 

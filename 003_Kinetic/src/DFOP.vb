@@ -85,8 +85,8 @@ Public Class DFOP
       Return g.InitialValue
     End Get
     Set(ByVal Val As String)
-      ' A value that cannot be parsed makes Double.Parse throw, and the empty Catch then leaves
-      ' g unchanged without any message.
+      ' A value that cannot be parsed makes Double.Parse throw, and the Catch then leaves g
+      ' unchanged with a message.
       Try
         If Double.Parse(Val) > 1 OrElse
            Double.Parse(Val) < 0 Then
@@ -101,6 +101,7 @@ Public Class DFOP
           g.InitialValue = Val
         End If
       Catch ex As Exception
+        MsgBox("Can't parse 'g' : " & Val & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
       End Try
     End Set
   End Property

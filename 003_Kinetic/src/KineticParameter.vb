@@ -128,12 +128,12 @@ Public Class KineticParameter
         Set(ByVal value As String)
             Try
                 Try
-                    ' "inf" in any letter case is stored as typed and leaves at once, without
+                    ' "inf" in any letter case is stored as R's "Inf" and leaves at once, without
                     ' raising update.
                     If value.ToLower <> "inf" Then
                         Double.Parse(value)
                     Else
-                        m_UpperBound = value
+                        m_UpperBound = "Inf"
                         Exit Property
                     End If
                 Catch ex As Exception

@@ -88,7 +88,7 @@ Public Class CompartmentResidueData
             Me.ResidueData = myResidue.ToArray
 
         Catch ex As Exception
-            MsgBox("Can't parse '" & ResidueData & "'" + vbNewLine + ex.Message, MsgBoxStyle.Critical)
+            MsgBox("Can't parse '" & ResidueData & "' / weight '" & Weight & "'" + vbNewLine + ex.Message, MsgBoxStyle.Critical)
         End Try
 
 

@@ -40,10 +40,11 @@ Public Class ProjectSettings
             Return myWorkingPath
         End Get
         Set(value As String)
-            ' In VB, Nothing equals "", so both leave the path unchanged.
+            ' In VB, Nothing equals "", so both leave the path unchanged, as does a cancelled picker.
             If value = "" Then
             ElseIf value.Contains("?") Then
-                myWorkingPath = GeneralSettings.selectDirectory(WorkingPath, "")
+                value = GeneralSettings.selectDirectory(WorkingPath, "")
+                If value <> "" Then myWorkingPath = value
             Else
                 myWorkingPath = value
             End If
@@ -77,9 +78,9 @@ Public Class ProjectSettings
             If value = "" Then
             Else
                 If value.Contains("?") Then
-                    ' The dialog result is kept, because Directory.Exists is false for the typed
-                    ' '?' text and the assignment below does not overwrite it.
-                    myTrialPath = GeneralSettings.selectDirectory(TrialPath, WorkingPath)
+                    ' The chosen folder is taken below; a cancelled picker gives "", which leaves
+                    ' the trial path unchanged.
+                    value = GeneralSettings.selectDirectory(TrialPath, WorkingPath)
                 End If
 
                 Dim f As FileInfo

@@ -38,8 +38,10 @@ Public Class RPaths
             Else
                 If value.Contains("?") Then
                     ' A '?' anywhere in the input opens the folder picker. A cancelled picker
-                    ' returns "", which fails the existence check below.
-                    myRPath = GeneralSettings.selectDirectory(RPath)
+                    ' returns "" and keeps the stored path.
+                    value = GeneralSettings.selectDirectory(RPath)
+                    If value = "" Then Exit Property
+                    myRPath = value
                 Else
                     myRPath = value
                 End If
@@ -150,7 +152,7 @@ Public Class GeneralSettings
     Public Shared Function selectDirectory( _
                                Optional ByVal PropertyName As String = Nothing, _
                                Optional ByVal StartDir As String = "") As String
-        Dim newFBD As New FolderBrowserDialog
+        Using newFBD As New FolderBrowserDialog
 
         With newFBD
             ' Reset clears any path or description left on the dialog.
@@ -165,6 +167,7 @@ Public Class GeneralSettings
                 Return .SelectedPath
             End If
         End With
+        End Using
         Return ""
     End Function
 End Class

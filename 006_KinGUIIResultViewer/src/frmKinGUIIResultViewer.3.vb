@@ -212,7 +212,7 @@ Partial Public Class frmKinGUIIResultViewer
         sOutput.Add("            Chi2Sigma : ".PadLeft(MaxLen) & sumChi2Sigma)
         sOutput.Add("             Chi2Err% : ".PadLeft(MaxLen) & sumchi)
 
-        stdOut.Add("             Chi2Err% : ".PadLeft(MaxLen + 3) & sumchi)
+        stdOut.Add("   " & "             Chi2Err% : ".PadLeft(MaxLen) & sumchi)
         stdOut.Add("")
 
         ' SFOLine marks the index of the blank line that ends this block in stdOut.

@@ -347,11 +347,10 @@ Partial Public Class frmKinGUIIResultViewer
             MyForm.Text = "KinGUI Viewer v" & VersionNumber & "   " & Filename
 
             'Add the Statmod and SOP dots
-            For count As Integer = 0 To tscbxShowCompounds.Items.Count - 1
-                OverviewCurve = New LineItem(KineticSFO & tscbxShowCompounds.Items(count).ToString)
-                ' count indexes MyForm's predicted curves by position in this window's compound
-                ' list. Both lists must therefore share order and length.
-                OverviewCurve = frmOverview.myPaneOverview.AddCurve(KineticSFO & tscbxShowCompounds.Items(count).ToString, MyForm.GraphListPredictedCurve.Item(count), ColKin)
+            For count As Integer = 0 To MyForm.tscbxShowCompounds.Items.Count - 1
+                OverviewCurve = New LineItem(KineticSFO & MyForm.tscbxShowCompounds.Items(count).ToString)
+                ' count indexes MyForm's predicted curves by position in MyForm's compound list.
+                OverviewCurve = frmOverview.myPaneOverview.AddCurve(KineticSFO & MyForm.tscbxShowCompounds.Items(count).ToString, MyForm.GraphListPredictedCurve.Item(count), ColKin)
                 With OverviewCurve
                     .Symbol.Type = SymbolType.None
                     .Line.IsVisible = True
@@ -397,8 +396,8 @@ Partial Public Class frmKinGUIIResultViewer
         End Try
 
         'general lines of the graph
-        MyForm.myPaneFit.Title.Text = txtFitTitle.Text & vbNewLine & tscbxShowCompounds.Items(0).ToString & KineticSFO
-        MyForm.myPaneResidue.Title.Text = txtResidualsTitle.Text & vbNewLine & tscbxShowCompounds.Items(0).ToString & KineticSFO
+        MyForm.myPaneFit.Title.Text = txtFitTitle.Text & vbNewLine & MyForm.tscbxShowCompounds.Items(0).ToString & KineticSFO
+        MyForm.myPaneResidue.Title.Text = txtResidualsTitle.Text & vbNewLine & MyForm.tscbxShowCompounds.Items(0).ToString & KineticSFO
         MyForm.zedPlot.AxisChange()
         MyForm.zedResidues.AxisChange()
         MyForm.Refresh()
@@ -572,8 +571,8 @@ Partial Public Class frmKinGUIIResultViewer
     End Sub
 
     ''' <summary>
-    ''' The overview hides itself on most machines (frmOverview_VisibleChanged). It is closed with
-    ''' the last visible viewer window, so that it no longer keeps the program running.
+    ''' A hidden overview is closed with the last visible viewer window, so that it no longer keeps
+    ''' the program running.
     ''' </summary>
     Private Sub frmKinGUIIResultViewer_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f IsNot Me AndAlso f.Visible) Then frmOverview.Close()

@@ -212,10 +212,6 @@ Public Class frmOverview
         End Try
     End Sub
 
-    Private Sub frmOverview_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not System.Environment.MachineName.StartsWith("DEVHOST01") Then Me.Visible = False
-    End Sub
-
     Private Sub SaveAppendixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAppendixToolStripMenuItem.Click
         Dim SFD As New SaveFileDialog
         With SFD

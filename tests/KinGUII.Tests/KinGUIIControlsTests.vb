@@ -40,6 +40,10 @@ Public Class KinGUIIControlsTests
                           "            sink  = TRUE,"}, parent.createScript)
             parent.Comp_Metabolites = {"Sink"}
             Assert.Equal({"            sink  = TRUE,"}, parent.createScript)
+            ' A position with no compartment on the form: no formation fraction, no compartment.
+            parent.Comp_Metabolites = {"B1", "C1"}
+            Assert.Equal({"MetB"}, parent.MetaboliteFFArray.Select(Function(ff) ff.MetaboliteName).ToArray)
+            Assert.Null(New KinGUIIControls.KinGUIIControls().getKinGUIICompartment(form, Pos.C1))
         End Using
     End Sub
 

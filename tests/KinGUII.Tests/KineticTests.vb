@@ -21,8 +21,9 @@ Public Class KineticTests
         Assert.Equal("Inf", p.UpperBound)
         p.UpperBound = "2"
         Assert.Equal("2", p.UpperBound)
-        p.UpperBound = "INF"
-        Assert.Equal("INF", p.UpperBound)
+        ' Any letter case is written as R's Inf.
+        p.UpperBound = "inf"
+        Assert.Equal("Inf", p.UpperBound)
     End Sub
 
     <Fact>

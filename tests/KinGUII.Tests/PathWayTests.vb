@@ -49,6 +49,17 @@ Public Class PathWayTests
         timer.Start()
     End Sub
 
+    ''' <summary>
+    ''' Answers the next file or folder dialog as a user would: types fileName and presses Open,
+    ''' or presses Cancel when fileName is Nothing.
+    ''' </summary>
+    Friend Shared Sub AnswerDialog(fileName As String)
+        WhenShown(Of Form)(Sub(dlg)
+                               If fileName IsNot Nothing Then dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                               dlg.Controls.OfType(Of Button).First(Function(b) b.Text = If(fileName Is Nothing, "Cancel", "Open")).PerformClick()
+                           End Sub)
+    End Sub
+
     Friend Shared Function Cmp(board As Global.KinGUII.frmPathWay, pos As Pos) As KinGUIICompartment
         Return board.MyKinGUIIControls.getKinGUIICompartment(board, pos)
     End Function
@@ -117,6 +128,39 @@ Public Class PathWayTests
             Assert.True(Cmp(board, Pos.C2).Enabled)
             Assert.True(ArrowOf(board, Pos.A0, Pos.A1).Enabled)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AModelFileThatFailsToLoadKeepsTheSettings()
+        Dim file = IO.Path.GetTempFileName & ".xml"
+        IO.File.WriteAllText(file, "<KinGUIIXMLInfo>")
+        Using board = NewBoard()
+            board.MySettings.ProjectSettings.TrialName = "Kept"
+            AnswerDialog(file)
+            board.tsmiLoadKinGUIIModel.PerformClick()
+            Assert.Equal(Color.Red, board.tsStatusLabel.ForeColor)
+            Assert.Equal("Kept", board.MySettings.ProjectSettings.TrialName)
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub GetInitialValuesSkipsCompartmentsThatAreNotOnTheBoard()
+        ' A result set of Parent and Met2, read into a board with Parent and Met1.
+        Dim script = IO.Path.Combine(IO.Path.GetTempPath, "KinGUIIInitial_" & Guid.NewGuid.ToString("N") & ".r")
+        Dim results = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Results", "Trial1 NLLS SFO  Parent.kgo")
+        IO.File.WriteAllText(script, "")
+        IO.File.WriteAllText(IO.Path.ChangeExtension(script, "kgo"), IO.File.ReadAllText(results).Replace("Met1", "Met2"))
+        Using board = NewBoard()
+            Global.KinGUII.My.MyProject.Forms.frmStart.Main = board
+            board.MyKinGUIIControls.loadKinGUIIControlsFromXML(board, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Model1.xml"))
+            AnswerDialog(script)
+            board.tsmiGetInitialValues.PerformClick()
+            Assert.Equal("99.98", Cmp(board, Pos.A0).Kinetic.SFO.M0.InitialValue)
+            Assert.Equal("0.1001", Cmp(board, Pos.A0).Kinetic.SFO.RateConstant.InitialValue)
+        End Using
+        IO.File.Delete(script)
+        IO.File.Delete(IO.Path.ChangeExtension(script, "kgo"))
     End Sub
 
 End Class

@@ -45,6 +45,28 @@ Public Class RScriptTests
     End Sub
 
     <Fact>
+    Public Sub SaveWritesScriptsAndABatchFileThatQuotesThePathToR()
+        Dim trial = IO.Path.Combine(IO.Path.GetTempPath, "KinGUIISave_" & Guid.NewGuid.ToString("N"))
+        Dim rPath = IO.Path.Combine(trial, "R 3.6")
+        IO.Directory.CreateDirectory(IO.Path.Combine(rPath, "Sourcefunctions"))
+        Using board = PathWayTests.NewBoard()
+            Scripts(board, eOptimizer.NLLS, trial)
+            Global.KinGUII.My.MySettings.Default.myRPath = rPath
+            Using dlg As New Global.KinGUII.frmViewScript
+                dlg.tsmiSaveBatchFile.PerformClick()
+                ' With no parent model in use there is no script: Save writes nothing and stops.
+                board.MyKinGUIIControls.getKinGUIICompartment(board, KinGUIIControls.KinGUIIControls.ePosition.A0).Kinetic.SFO.Used = False
+                dlg.tsmiSaveScripts.PerformClick()
+                Assert.Empty(dlg.RScripts)
+            End Using
+        End Using
+        Assert.True(IO.File.Exists(IO.Path.Combine(trial, "T1 NLLS SFO  Parent.R")))
+        Assert.Contains("""" & IO.Path.Combine(rPath, "bin\i386\Rscript.exe") & """ ""T1 NLLS SFO  Parent.R""",
+                        IO.File.ReadAllLines(IO.Path.Combine(trial, "StartRScript.bat")))
+        IO.Directory.Delete(trial, True)
+    End Sub
+
+    <Fact>
     Public Sub AScriptRunInRYieldsResultsTheViewerReads()
         Dim trial = IO.Path.Combine(IO.Path.GetTempPath, "KinGUIIRun_" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(trial)

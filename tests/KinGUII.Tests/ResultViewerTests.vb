@@ -38,21 +38,26 @@ Public Class ResultViewerTests
     End Sub
 
     <Fact>
-    Public Sub TheHiddenOverviewClosesWithTheLastViewer()
-        ' Two result sets: a viewer each, and the overview, which hides itself on this machine.
+    Public Sub SeveralResultSetsShowAViewerEachAndTheOverview()
+        ' Two result sets with other compounds: a viewer each, and the overview.
         Dim second = IO.Path.Combine(IO.Path.GetTempPath, "Trial2 NLLS SFO  Parent")
         For Each ending In {".r", ".kgo", ".kgg"}
-            IO.File.Copy(SetName & ending, second & ending, True)
+            IO.File.WriteAllText(second & ending, IO.File.ReadAllText(SetName & ending).Replace("Parent", "Pesti1").Replace("Met1", "Met2"))
         Next
         Dim viewer As New frmKinGUIIResultViewer(Nothing, False)
         viewer.RFiles.AddRange({SetName & ".r", second & ".r"})
         viewer.startshow()
         viewer.Show()
-        Assert.Equal(2, Application.OpenForms.OfType(Of frmKinGUIIResultViewer).Count(Function(f) f.Visible))
-        For Each shown In Application.OpenForms.OfType(Of frmKinGUIIResultViewer).ToList
+        Dim viewers = Application.OpenForms.OfType(Of frmKinGUIIResultViewer).Where(Function(f) f.Visible).ToList
+        Assert.Equal(2, viewers.Count)
+        Assert.Contains(vbNewLine & "Pesti1 (SFO)", viewers.Single(Function(f) f IsNot viewer).myPaneFit.Title.Text)
+        Dim overview = Application.OpenForms.OfType(Of frmOverview).Single
+        Assert.True(overview.Visible)
+        Assert.Equal({" (SFO)Parent", " (SFO)Met1", " (SFO)Pesti1", " (SFO)Met2"}, overview.myPaneOverview.CurveList.Select(Function(c) c.Label.Text).Where(Function(l) l.StartsWith(" (")).ToArray)
+        For Each shown In viewers
             shown.Close()
         Next
-        Assert.Empty(Application.OpenForms.OfType(Of frmOverview))
+        overview.Close()
     End Sub
 
     <Fact>
