@@ -55,7 +55,7 @@ Public Class RScriptTests
             Using dlg As New Global.KinGUII.frmViewScript
                 dlg.tsmiSaveBatchFile.PerformClick()
                 ' With no parent model in use there is no script: Save writes nothing and stops.
-                board.MyKinGUIIControls.getKinGUIICompartment(board, KinGUIIControls.KinGUIIControls.ePosition.A0).Kinetic.SFO.Used = False
+                PathWayTests.Cmp(board, KinGUIIControls.KinGUIIControls.ePosition.A0).Kinetic.SFO.Used = False
                 dlg.tsmiSaveScripts.PerformClick()
                 Assert.Empty(dlg.RScripts)
             End Using
