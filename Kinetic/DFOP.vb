@@ -143,7 +143,7 @@ Public Class DFOP
       ' If building the script fails, an empty array is returned instead of an exception
       ' reaching the grid.
       Try
-        S = createScript.ToArray
+        S = createScript()
       Catch ex As Exception
       End Try
       Return S

@@ -153,7 +153,7 @@ Public Class FOMC
             Dim sF(-1) As String
             Try
 
-                sF = createScript.ToArray()
+                sF = createScript()
             Catch ex As Exception
 
             End Try

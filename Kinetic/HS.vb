@@ -34,18 +34,14 @@ Public Class HS
     <[ReadOnly](False)> _
     Property DT50Fast() As String
         Get
-            Dim DT50 As Double = 0.0
             ' With the default kFast of 0.1 this shows 6.931. A rate of zero divides to infinity
             ' instead of throwing.
-            DT50 = Math.Round(Math.Log(2.0) / Double.Parse(Me.kFast.InitialValue), 3)
-            Return DT50
+            Return Math.Round(Math.Log(2.0) / Double.Parse(Me.kFast.InitialValue), 3)
         End Get
         Set(ByVal Value As String)
-            Dim DT50 As Double = 0.0
             ' Value is a String converted implicitly for the division. Non-numeric text throws
             ' here, before InitialValue's own checks run.
-            DT50 = Math.Round(Math.Log(2.0) / Value, 4)
-            Me.kFast.InitialValue = DT50
+            Me.kFast.InitialValue = Math.Round(Math.Log(2.0) / Value, 4)
         End Set
     End Property
 
@@ -68,16 +64,12 @@ Public Class HS
     <Description("DT50 Slow = ln(2)/kFast")> _
     Property DT50Slow() As String
         Get
-            Dim DT50 As Double = 0.0
             ' With the default kSlow of 0.01 this shows 69.315.
-            DT50 = Math.Round(Math.Log(2.0) / Double.Parse(Me.kSlow.InitialValue), 3)
-            Return DT50
+            Return Math.Round(Math.Log(2.0) / Double.Parse(Me.kSlow.InitialValue), 3)
         End Get
         Set(ByVal Value As String)
-            Dim DT50 As Double = 0.0
             ' Same conversion as DT50 Fast. A DT50 Slow of 100 stores 0.0069.
-            DT50 = Math.Round(Math.Log(2.0) / Value, 4)
-            Me.kSlow.InitialValue = DT50
+            Me.kSlow.InitialValue = Math.Round(Math.Log(2.0) / Value, 4)
         End Set
     End Property
 
@@ -144,7 +136,7 @@ Public Class HS
             Dim sF(-1) As String
             Try
 
-                sF = createScript.ToArray()
+                sF = createScript()
             Catch ex As Exception
 
             End Try

@@ -202,7 +202,7 @@ Public Class KineticParameter
         theLine = theLine & " list("
         Offset = theLine.Length
         ' The initial value is written exactly as typed, not reformatted.
-        Lines2Add.Add(theLine & "ini   = " & m_InitialValue.ToString & ",")
+        Lines2Add.Add(theLine & "ini   = " & m_InitialValue & ",")
 
         Offset = theLine.Length
         If Fixed Then
@@ -211,9 +211,9 @@ Public Class KineticParameter
             theAddline = "fixed = 0,"
         End If
         Lines2Add.Add(theAddline.PadLeft(Offset + theAddline.Length))
-        theAddline = "lower = " & LowerBound.ToString & ","
+        theAddline = "lower = " & LowerBound & ","
         Lines2Add.Add(theAddline.PadLeft(Offset + theAddline.Length))
-        theAddline = "upper = " & UpperBound.ToString & "),"
+        theAddline = "upper = " & UpperBound & "),"
         Lines2Add.Add(theAddline.PadLeft(Offset + theAddline.Length))
         Return Lines2Add
     End Function

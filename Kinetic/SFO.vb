@@ -83,7 +83,7 @@ Browsable(True)> Public Property DT50 As String
             Try
                 ' Any failure is reported in a message box, and the grid then shows an empty
                 ' array.
-                _STList = createScript.ToArray
+                _STList = createScript()
             Catch ex As Exception
                 MsgBox("Error creating script")
             End Try
