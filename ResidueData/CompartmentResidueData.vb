@@ -177,14 +177,9 @@ Public Class CompartmentResidueData
     Public Property ScriptOut() As String()
         Get
             Dim myResult As New List(Of String)
-            Dim myLargestLength As Integer = 6
             Dim myCMD_Time, myCMD_RD, myCMD_w As String
             myCMD_Time = "" : myCMD_RD = "" : myCMD_w = ""
             Dim myCMDLength As Integer = 0
-
-            If Me.InverseWeights Then
-                If Me.Digits + 2 > myLargestLength Then myLargestLength = Me.Digits + 2
-            End If
 
             ' Every entry in all three vectors is padded to the longest entry, so columns line up.
             ' For example, times {0, 14} and residues {"1.25", "NA"} give width 4: "   0", "  14",
