@@ -2,8 +2,6 @@ Imports System.Xml.Serialization
 Imports Kinetic
 Imports ZedGraph
 
-#Region "by hand"
-
 ''' <summary>
 ''' Settings for one compartment. The array properties start empty rather than Nothing, so a new
 ''' instance can be looped over without null checks.
@@ -28,5 +26,3 @@ Public Class CompartmentXML_Info
 
 End Class
 
-
-#End Region

@@ -56,9 +56,9 @@ Public Class KinGUIIArrow
             ' Only compartments on the same form are searched. When several share the position,
             ' First takes the earliest in Controls order.
             Dim colControls = From control In FormParent.Controls.OfType(Of KinGUIICompartment)() _
-                                  Where CType(control, KinGUIICompartment).PathwayPosition = _
+                                  Where control.PathwayPosition = _
                                   XML_Info.ParentPosition _
-                              Select CType(control, KinGUIICompartment)
+                              Select control
 
             Try
                 ' When no compartment matches, First throws, the exception is ignored, and the
@@ -99,14 +99,14 @@ Public Class KinGUIIArrow
             ' ParentPosition must therefore be set before MetabolitePosition.
             If MetabolitePosition = ePosition.Sink Then
                 colControls = From control In FormParent.Controls.OfType(Of KinGUIICompartment)
-                              Where CType(control, KinGUIICompartment).SinkParentPosition = ParentPosition _
-                                 AndAlso CType(control, KinGUIICompartment).PathwayPosition = ePosition.Sink _
-                              Select CType(control, KinGUIICompartment)
+                              Where control.SinkParentPosition = ParentPosition _
+                                 AndAlso control.PathwayPosition = ePosition.Sink _
+                              Select control
             Else
                 colControls = From control In FormParent.Controls.OfType(Of KinGUIICompartment)
-                              Where CType(control, KinGUIICompartment).PathwayPosition = _
+                              Where control.PathwayPosition = _
                                    XML_Info.MetabolitePosition _
-                               Select CType(control, KinGUIICompartment)
+                               Select control
             End If
 
             Try
@@ -132,7 +132,6 @@ Public Class KinGUIIArrow
         Set(ByVal eValue As eState)
 
             'IMPORTANT! THE ORDER MATTERS!
-            XML_Info.State = eValue
             XML_Info.State = eValue
             Select Case XML_Info.State
 
@@ -201,7 +200,7 @@ Public Class KinGUIIArrow
         Set(ByVal eValue As eArrowDirection)
             ' Changing the base direction does not reapply State, so the drawn Direction follows
             ' it only at the next State change.
-            XML_Info.Par2MetDirection = CType(eValue, eArrowDirection)
+            XML_Info.Par2MetDirection = eValue
             RaisePaintEvent(Me, Nothing)
         End Set
     End Property
@@ -248,7 +247,7 @@ Public Class KinGUIIArrow
 
     Private Sub KinGUIIArrow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
 
-        Select Case CType(State, eState)
+        Select Case State
             Case eState.ParentToMetabolite
                 Par2Met_Met2Par()
             Case eState.MetaboliteToParent
@@ -408,7 +407,7 @@ Public Class KinGUIIArrow
         newlist.Clear()
 
         For Each buff In list
-            If Not buff = Position2Delete.ToString Then newlist.Add(buff.ToString)
+            If Not buff = Position2Delete.ToString Then newlist.Add(buff)
         Next
 
         Return newlist.ToArray
@@ -457,29 +456,29 @@ Public Class KinGUIIArrow
     ''' is its only effect there.
     ''' </summary>
     Public Function checkTwoStarts() As Boolean
-        Dim d As New Form
+        Dim FormParent As New Form
         Dim allmsg As New List(Of String)
         Dim names As New List(Of String)
 
         Try
-            d = CType(Parent, Form)
+            FormParent = CType(Parent, Form)
         Catch ex As Exception
             Return True
         End Try
 
-        If IsNothing(d) Then Return True
+        If IsNothing(FormParent) Then Return True
 
-        Dim zähler = From ctrl In d.Controls.OfType(Of KinGUIICompartment)
-                   Where CType(ctrl, KinGUIICompartment).Connected = True _
-                   AndAlso CType(ctrl, KinGUIICompartment).Comp_Parents.Count = 0 _
-                   AndAlso CType(ctrl, KinGUIICompartment).Comp_Metabolites.Count >= 1 _
-                   AndAlso CType(ctrl, KinGUIICompartment).PathwayPosition <> ePosition.Sink _
-                   Select CType(ctrl, KinGUIICompartment)
+        Dim startPoints = From ctrl In FormParent.Controls.OfType(Of KinGUIICompartment)
+                   Where ctrl.Connected = True _
+                   AndAlso ctrl.Comp_Parents.Count = 0 _
+                   AndAlso ctrl.Comp_Metabolites.Count >= 1 _
+                   AndAlso ctrl.PathwayPosition <> ePosition.Sink _
+                   Select ctrl
 
-        If zähler.Count <= 1 Then Return True
+        If startPoints.Count <= 1 Then Return True
 
         names.Clear()
-        For Each control In zähler
+        For Each control In startPoints
             ' Line breaks in the compartment text are removed so that every name fits on one line
             ' of the message.
             names.Add(Replace(control.Text, vbNewLine, ""))

@@ -5,17 +5,12 @@ Imports System.ComponentModel
 Imports Kinetic
 Imports zedgraph
 Imports System.Globalization
-Imports KinGUIIControls.KinGUIISharedFunctions
-Imports KinGUIIControls.Init
 
 Public Class KinGUIICompartment
     Inherits Button
 
     Const Category As String = "_KinGUII_Compartment"
-    ''' <summary>
-    ''' Held as a string and converted with CInt wherever it is used.
-    ''' </summary>
-    Const MaxNameLen As String = "10"
+    Const MaxNameLen As Integer = 10
 
     Public Sub New()
         Me.BackColor = Color.WhiteSmoke
@@ -50,12 +45,12 @@ Public Class KinGUIICompartment
                 MsgBox("Compartment '" & value & "' already defined at" & vbCrLf & _
                        "Pathway position " & test, MsgBoxStyle.Exclamation)
             End If
-            If value.Length > CInt(MaxNameLen) Then
+            If value.Length > MaxNameLen Then
                 Console.WriteLine("Compartmentname to long (max 10 chars)")
 
                 Console.WriteLine("Orig.: " & value)
                 ' Names longer than MaxNameLen are silently cut to the first 10 characters.
-                value = value.Substring(0, CInt(MaxNameLen))
+                value = value.Substring(0, MaxNameLen)
                 Console.WriteLine("Cut  : " & value)
             End If
             XML_Info.CompartmentName = value
@@ -188,12 +183,12 @@ Public Class KinGUIICompartment
             ' entries down.
             While i <= Hitlist.Count - 1
                 For Each strName In Comp_Metabolites
-                    If CType(Hitlist(i).MetabolitePosition, ePosition).ToString = strName Then
+                    If Hitlist(i).MetabolitePosition.ToString = strName Then
                         ListOfCompartments.Add(strName)
                         Exit For
                     End If
                 Next
-                If Not ListOfCompartments.Contains(CType(Hitlist(i).MetabolitePosition, ePosition).ToString) Then
+                If Not ListOfCompartments.Contains(Hitlist(i).MetabolitePosition.ToString) Then
                     Hitlist.RemoveAt(i)
                 Else
                     i += 1
@@ -203,10 +198,10 @@ Public Class KinGUIICompartment
             For i = 0 To Comp_Metabolites.Count - 1
                 strName = Comp_Metabolites(i)
                 ' Sink never gets a formation fraction.
-                If strName = CType(ePosition.Sink, ePosition).ToString Then Continue For
+                If strName = ePosition.Sink.ToString Then Continue For
 
                 For Each myFF As MetaboliteFF In Hitlist
-                    If CType(myFF.MetabolitePosition, ePosition).ToString = strName Then
+                    If myFF.MetabolitePosition.ToString = strName Then
                         myFirst = False
                         Exit For
                     End If
@@ -218,9 +213,8 @@ Public Class KinGUIICompartment
                 End If
                 ' Sink circles are excluded because they carry a SinkParentPosition. A position
                 ' with no matching compartment on the form gets no formation fraction.
-                mycontrol = myForm.Controls.OfType(Of KinGUIICompartment).Where(Function(control) CType(control.PathwayPosition, ePosition).ToString = strName) _
-                                              .Where(Function(control) control.SinkParentPosition = ePosition.NotDefined) _
-                                                .Select(Function(control) DirectCast(control, KinGUIICompartment))
+                mycontrol = myForm.Controls.OfType(Of KinGUIICompartment).Where(Function(control) control.PathwayPosition.ToString = strName) _
+                                              .Where(Function(control) control.SinkParentPosition = ePosition.NotDefined)
                 myCompartment = mycontrol.FirstOrDefault
                 If IsNothing(myCompartment) Then Continue For
 
@@ -340,12 +334,12 @@ Public Class KinGUIICompartment
         myStrings.Add("Position : " & PathwayPosition.ToString)
         myMetabolites.Clear()
         For Each item As String In Comp_Metabolites
-            myMetabolites.Add(item.ToString)
+            myMetabolites.Add(item)
         Next
         myStrings.Add("*Mets    : " & Join(myMetabolites.ToArray, ", "))
         myMetabolites.Clear()
         For Each item As String In Comp_Parents
-            myMetabolites.Add(item.ToString)
+            myMetabolites.Add(item)
         Next
         myStrings.Add("*Pars    : " & Join(myMetabolites.ToArray, ", "))
         Try
@@ -367,7 +361,7 @@ Public Class KinGUIICompartment
             ' Starts as an empty array, so any failure in createScript returns no lines.
             Dim rVal(-1) As String
             Try
-                rVal = createScript.ToArray
+                rVal = createScript()
             Catch ex As Exception
 
             End Try
@@ -384,11 +378,9 @@ Public Class KinGUIICompartment
     ''' </summary>
     Public Function createScript() As String()
         Dim myParts(5) As String
-        Dim myName As String = ""
         Dim myInfo As String = ""
         Dim strName As String = ""
-        Dim myFirst As Boolean = True
-        Dim mycontrol As IEnumerable(Of MetaboliteFF) = Nothing
+        Dim myFFs As IEnumerable(Of MetaboliteFF) = Nothing
         Dim myFF As MetaboliteFF = New MetaboliteFF
         ' With no metabolites the result is a single line, sink = FALSE.
         If Comp_Metabolites.Count = 0 Then
@@ -397,7 +389,7 @@ Public Class KinGUIICompartment
         Select Case True
             ' A lone Sink must return early. Otherwise the trimming below would cut the "(" from
             ' "c(".
-            Case Comp_Metabolites.Count = 1 AndAlso Comp_Metabolites(0) = CType(ePosition.Sink, ePosition).ToString
+            Case Comp_Metabolites.Count = 1 AndAlso Comp_Metabolites(0) = ePosition.Sink.ToString
                 Return {"            sink  = TRUE,"}
             Case Else
         End Select
@@ -415,9 +407,9 @@ Public Class KinGUIICompartment
             strName = Comp_Metabolites(i)
             ' Sink is skipped unless it is last, since its flag goes on the sink line rather than
             ' into the lists.
-            If strName = CType(ePosition.Sink, ePosition).ToString And Not i = Comp_Metabolites.Count - 1 Then
+            If strName = ePosition.Sink.ToString And Not i = Comp_Metabolites.Count - 1 Then
                 Continue For
-            ElseIf strName = CType(ePosition.Sink, ePosition).ToString Then
+            ElseIf strName = ePosition.Sink.ToString Then
                 For t = 0 To 4
                     ' This removes the trailing comma left by the previous metabolite before
                     ' closing each list.
@@ -429,12 +421,11 @@ Public Class KinGUIICompartment
             End If
 
             ' Metabolites are matched to their formation fraction by position name.
-            mycontrol = MetaboliteFFArray.OfType(Of MetaboliteFF).Where(Function(FormationFraction) CType(FormationFraction.MetabolitePosition, ePosition).ToString = strName) _
-                                              .Where(Function(FormationFraction) FormationFraction.MetabolitePosition <> ePosition.Sink) _
-                                                .Select(Function(FormationFraction) DirectCast(FormationFraction, MetaboliteFF))
+            myFFs = MetaboliteFFArray.OfType(Of MetaboliteFF).Where(Function(FormationFraction) FormationFraction.MetabolitePosition.ToString = strName) _
+                                              .Where(Function(FormationFraction) FormationFraction.MetabolitePosition <> ePosition.Sink)
 
             Try
-                myFF = mycontrol.First
+                myFF = myFFs.First
             Catch ex As Exception
                 ' If a metabolite has no formation fraction, the lines built so far are returned
                 ' with their lists unclosed.
@@ -443,7 +434,7 @@ Public Class KinGUIICompartment
 
             ' When the metabolite has no name, its position name is used instead.
             If myFF.MetaboliteName = "" Then
-                myInfo = CType(myFF.MetabolitePosition, ePosition).ToString
+                myInfo = myFF.MetabolitePosition.ToString
             Else
                 myInfo = myFF.MetaboliteName
             End If
@@ -472,7 +463,7 @@ Public Class KinGUIICompartment
 
         Next
 
-        If Comp_Metabolites.Contains(CType(ePosition.Sink, ePosition).ToString) Then
+        If Comp_Metabolites.Contains(ePosition.Sink.ToString) Then
             myParts(5) = myParts(5) & "TRUE,"
         Else
             myParts(5) = myParts(5) & "FALSE,"
@@ -488,8 +479,7 @@ Public Class KinGUIICompartment
         Try
             myParent = CType(Me.Parent, Form)
             Dim mycontrol As IEnumerable(Of KinGUIICompartment) = _
-               myParent.Controls.OfType(Of KinGUIICompartment).Where(Function(control) control.CompartmentName = CompartmentName) _
-                             .Select(Function(control) DirectCast(control, KinGUIICompartment))
+               myParent.Controls.OfType(Of KinGUIICompartment).Where(Function(control) control.CompartmentName = CompartmentName)
 
             If mycontrol.Count <> 0 Then
                 ' Only the first compartment with the same name is checked. Its position is

@@ -66,8 +66,6 @@ Public Class KinGUIIControls
     ''' <remarks></remarks>
     Public Sub resetKinGUII(ByVal ParentForm As Form)
 
-        Dim XMLInfo As New KinGUIIXMLInfo
-
         Dim ArrowList As New List(Of KinGUIIArrow)
         Dim CompartmentList As New List(Of KinGUIICompartment)
 
