@@ -18,8 +18,8 @@ Partial Public Class frmKinGUIIResultViewer
 
 
     Public isNetworkDeployed As Boolean = False
-    Public sec As Boolean = False
-    Public BSearch As String = "LABHOST"
+    Public Secondary As Boolean = False
+    Public AppendixHostPrefix As String = "LABHOST"
 
 #Region "Properties"
     <Description("OutputFilename as string"), Category("OutputFilename"), DisplayName("OutputFilename"), [ReadOnly](False), Browsable(True)> _
@@ -80,9 +80,9 @@ Partial Public Class frmKinGUIIResultViewer
         Application.CurrentCulture = New CultureInfo("en-US")
         init()
 
-        ' Appendix tabs stay only on machines whose name starts with BSearch; ToUpper makes the
+        ' Appendix tabs stay only on machines whose name starts with AppendixHostPrefix; ToUpper makes the
         ' prefix match case-insensitive.
-        If Not Environment.MachineName.ToUpper.StartsWith(BSearch) Then
+        If Not Environment.MachineName.ToUpper.StartsWith(AppendixHostPrefix) Then
             For count As Integer = 0 To TabControl.TabPages.Count - 1
                 If TabControl.TabPages(count).Text.StartsWith("App") Then
                     TabControl.TabPages.RemoveAt(count)
@@ -113,12 +113,12 @@ Partial Public Class frmKinGUIIResultViewer
         Me.Refresh()
     End Sub
 
-    Public Sub New(ByVal CMDRFILES As List(Of String), ByVal sec As Boolean)
+    Public Sub New(ByVal CMDRFILES As List(Of String), ByVal Secondary As Boolean)
         InitializeComponent()
 
         ' This constructor removes only the last tab page, so the appendix tab has to stay last in
         ' the designer order.
-        If Not Environment.MachineName.ToUpper.StartsWith(BSearch) Then
+        If Not Environment.MachineName.ToUpper.StartsWith(AppendixHostPrefix) Then
             TabControl.TabPages.RemoveAt(TabControl.TabPages.Count - 1)
         End If
 
@@ -131,7 +131,7 @@ Partial Public Class frmKinGUIIResultViewer
         End If
 
         ' The parameter shadows the field, so Me. is needed to store it.
-        Me.sec = sec
+        Me.Secondary = Secondary
 
         Try
             Appendix(Me)
@@ -184,7 +184,7 @@ Partial Public Class frmKinGUIIResultViewer
             isNetworkDeployed = False
         End If
 
-        If Environment.MachineName.ToUpper.StartsWith(BSearch) Then
+        If Environment.MachineName.ToUpper.StartsWith(AppendixHostPrefix) Then
             SaveAppendixToolStripMenuItem.Visible = True
             tsmiStdAppendix.Visible = True
         End If

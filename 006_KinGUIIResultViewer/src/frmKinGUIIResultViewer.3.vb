@@ -8,21 +8,6 @@ Imports ZedGraph
 Partial Public Class frmKinGUIIResultViewer
     Inherits System.Windows.Forms.Form
 
-#Region "Controls"
-
-#End Region
-
-#Region "Private class variable"
-
-#End Region
-
-
-
-#Region "Public class variable"
-
-#End Region
-
-
 #Region "MACRO_getDetailedOUT_InitialValues - builds guided text message for detailed.out to display in outputtextbox and summary table"
     Private Function getDetailedOUT_InitialValues(ByVal OutputFile As String()) As List(Of String)
 

@@ -462,12 +462,12 @@ Partial Public Class frmKinGUIIResultViewer
 
 
         Dim oline As String = ""
-        Dim pfl, pfl2 As Integer
+        Dim residualEnd As Integer
         Dim cmp As String = ""
         Dim CorrLine As String = ""
         Dim line As String
         Dim outputfiles As New List(Of String)
-        Dim stk As Integer = 0
+        Dim predictedEnd As Integer = 0
 
         ' Add stats und correlation
         result.Add("# ---------------------------------")
@@ -500,9 +500,8 @@ Partial Public Class frmKinGUIIResultViewer
         r1Start = m1Start
         p1Start = InStr(oline, "observed") + "observed".Length
         m1Start = p1Start
-        stk = InStr(oline, "predicted") + "predicted".Length
-        pfl2 = stk
-        pfl = InStr(oline, "residual") + "residual".Length
+        predictedEnd = InStr(oline, "predicted") + "predicted".Length
+        residualEnd = InStr(oline, "residual") + "residual".Length
 
         ' header hinzufügen
         outputfiles.Add("".PadLeft(dateStart))
@@ -549,16 +548,16 @@ Partial Public Class frmKinGUIIResultViewer
             ' schreibt "chapter in the first rows of the list
             For j As Integer = 0 To mvalues.Count - 1
                 DateOut = chapter.First.Substring(r1Start, p1Start - r1Start)
-                DateOut &= chapter.First.Substring(m1Start, stk - m1Start)
-                DateOut &= chapter.First.Substring(pfl2, pfl - pfl2 - 1)
+                DateOut &= chapter.First.Substring(m1Start, predictedEnd - m1Start)
+                DateOut &= chapter.First.Substring(predictedEnd, residualEnd - predictedEnd - 1)
                 If j = 0 Then
                     outputfiles.Item(1) &= " " & DateOut
                     outputfiles.Item(0) &= " " & ("Compartment " & input(1)).PadRight(DateOut.Length)
                 End If
 
                 CorrLine = mvalues(j).Substring(r1Start, p1Start - r1Start)
-                CorrLine &= mvalues(j).Substring(m1Start, stk - m1Start)
-                CorrLine &= mvalues(j).Substring(pfl2, pfl - pfl2 - 1)
+                CorrLine &= mvalues(j).Substring(m1Start, predictedEnd - m1Start)
+                CorrLine &= mvalues(j).Substring(predictedEnd, residualEnd - predictedEnd - 1)
                 ' A compartment may have no more rows than the first one, or this index runs past
                 ' the list.
                 outputfiles(j + 2) &= " " & CorrLine

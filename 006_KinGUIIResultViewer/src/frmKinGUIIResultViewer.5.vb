@@ -68,7 +68,7 @@ Partial Public Class frmKinGUIIResultViewer
         ' Formats a positive value to Digits places or digits. Example with Digits = 3: 0.0005
         ' gives "<0.001", 0.5 gives "0.500", 12.3456 gives "12.35", and 12345.678 gives "12346".
         Dim CutOff As Double = 0        'cut off value
-        Dim THUS As Integer             'temp value to store the exponent
+        Dim Exponent As Integer             'temp value to store the exponent
         Dim Cutoffvalue As Double = 0   'temp value to store the CutOFF Value
         Dim sb As New StringBuilder     'Temp variable to hold the string 0's for the number format
         Dim NumDigits As Integer = 0    'temp test for number of digits
@@ -94,12 +94,12 @@ Partial Public Class frmKinGUIIResultViewer
             'Format for all numbers between cutoffvalue and 1 
             If Number > 1 Then
                 'Calculate the first pre number digit
-                THUS = Math.Floor(Math.Log10(Number))
+                Exponent = Math.Floor(Math.Log10(Number))
                 'Calculate the number of rest digits
-                NumDigits = Digits - THUS
+                NumDigits = Digits - Exponent
 
-                ' Number is at most Cutoffvalue here, so THUS is at most Digits and NumDigits is
-                ' never negative. An exact 1000 with Digits 3 takes Case 0 and gives "1000".
+                ' Number is at most Cutoffvalue here, so Exponent is at most Digits and NumDigits
+                ' is never negative. An exact 1000 with Digits 3 takes Case 0 and gives "1000".
                 Select Case NumDigits
                     Case 0
                         tmpDbl = Math.Round(Number, 0)
@@ -120,7 +120,7 @@ Partial Public Class frmKinGUIIResultViewer
 
     'This function is called if the user opens nd resets the form and then plots results from a tmp folder that has to be deleted       
     Public Sub resetForm()
-        If sec Then Me.Close()
+        If Secondary Then Me.Close()
         frmStart.Button1_Click(Me, Nothing)
         Me.Close()
     End Sub
@@ -138,9 +138,9 @@ Partial Public Class frmKinGUIIResultViewer
 
             With dialog
                 .Reset()
-                ' Multiple selection is offered only when the machine name begins with BSearch.
+                ' Multiple selection is offered only when the machine name begins with AppendixHostPrefix.
                 ' Several files then open as extra windows plus the overview.
-                .Multiselect = IIf(Environment.MachineName.ToUpper.StartsWith(BSearch), True, False)
+                .Multiselect = IIf(Environment.MachineName.ToUpper.StartsWith(AppendixHostPrefix), True, False)
                 .Filter = "R-Script files (*.r)|*.r|All files (*.*)|*.*"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 RFiles.AddRange(.FileNames)
@@ -162,11 +162,9 @@ Partial Public Class frmKinGUIIResultViewer
             Exit Sub
         Else
             For Each tmpstring As String In RFiles
-                Dim Dummy() As String = {}
-
                 ' The first file loads into this window unless it is a secondary one. Every other
                 ' file gets its own new secondary viewer.
-                If tmpstring = RFiles.First And sec = False Then
+                If tmpstring = RFiles.First And Secondary = False Then
                     Result = showResults(Me, tmpstring)
                     If Result = False Then
                         ' A failed file stops the loop, and clearing RFiles lets this window
@@ -403,10 +401,10 @@ Partial Public Class frmKinGUIIResultViewer
         MyForm.Refresh()
 
         Try
-            If Environment.MachineName.ToUpper.StartsWith(BSearch) = False Then
+            If Environment.MachineName.ToUpper.StartsWith(AppendixHostPrefix) = False Then
             Else
-                ' This runs only when the machine name begins with BSearch, and its exceptions are
-                ' swallowed.
+                ' This runs only when the machine name begins with AppendixHostPrefix, and its
+                ' exceptions are swallowed.
                 MyForm.Appendix(MyForm)      'Dont let any error handling take place
             End If
         Catch ex As Exception

@@ -35,8 +35,6 @@ Partial Public Class frmKinGUIIResultViewer
     Public TrialName As String
     Public WorkingDir As String
 
-    Private _getDetailedOUT_MeasVSPred As Object
-
     Private m_OutputFilename As String
     Private m_GraphDataFileName As String
     ''' <summary>

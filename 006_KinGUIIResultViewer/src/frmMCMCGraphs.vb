@@ -102,9 +102,9 @@ Public Class frmMCMCGraphs
     Private Sub pbCorrelation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbCorrelation.Click
 
         ' The cast assumes the click came from the mouse, which supplies MouseEventArgs.
-        Dim X As MouseEventArgs = CType(e, MouseEventArgs)
+        Dim MouseArgs As MouseEventArgs = CType(e, MouseEventArgs)
 
-        If X.Button = Windows.Forms.MouseButtons.Right Then
+        If MouseArgs.Button = Windows.Forms.MouseButtons.Right Then
 
             Process.Start(CorrelationFile)
 
@@ -114,9 +114,9 @@ Public Class frmMCMCGraphs
 
     Private Sub pbDensity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbDensity.Click
 
-        Dim X As MouseEventArgs = CType(e, MouseEventArgs)
+        Dim MouseArgs As MouseEventArgs = CType(e, MouseEventArgs)
 
-        If X.Button = Windows.Forms.MouseButtons.Right Then
+        If MouseArgs.Button = Windows.Forms.MouseButtons.Right Then
 
             Process.Start(DensityFile)
 
