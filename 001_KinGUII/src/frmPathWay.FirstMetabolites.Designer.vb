@@ -4,7 +4,7 @@ Partial Class frmPathWay
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeFirstMetabolites()
         Dim CompartmentResidueData1 As KinGUIIControls.CompartmentResidueData = New KinGUIIControls.CompartmentResidueData()
         Dim Kinetic1 As Kinetic.Kinetic = New Kinetic.Kinetic()
         Dim Dfop1 As Kinetic.DFOP = New Kinetic.DFOP()

@@ -1,10 +1,7 @@
 Option Compare Text
 Option Explicit On
 
-Imports KinGUII.KineticController
 Imports System.IO
-Imports KinGUII.XmlSettings
-Imports KinGUII.Settings
 
 Partial Public Class frmPathWay
     Inherits System.Windows.Forms.Form

@@ -5,7 +5,7 @@ Partial Class frmPathWay
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeSecondAndThirdMetabolites()
         Dim CompartmentResidueData116 As KinGUIIControls.CompartmentResidueData = New KinGUIIControls.CompartmentResidueData()
         Dim Kinetic153 As Kinetic.Kinetic = New Kinetic.Kinetic()
         Dim DFOP37 As Kinetic.DFOP = New Kinetic.DFOP()

@@ -2,7 +2,7 @@ Partial Class frmPathWay
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeSinks()
         Dim CompartmentResidueData1 As KinGUIIControls.CompartmentResidueData = New KinGUIIControls.CompartmentResidueData()
         Dim Kinetic1 As Kinetic.Kinetic = New Kinetic.Kinetic()
         Dim Dfop1 As Kinetic.DFOP = New Kinetic.DFOP()

@@ -1028,10 +1028,10 @@ Partial Class frmPathWay
         Me.SinkD2.BackColor = System.Drawing.Color.WhiteSmoke
         Me.SinkD2.Comp_Metabolites = New String(-1) {}
         Me.SinkD2.Comp_Parents = New String(-1) {}
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
+        Me.InitializeSinks()
+        Me.InitializeSecondAndThirdMetabolites()
+        Me.InitializeFirstMetabolites()
+        Me.InitializeParentAndLayout()
     End Sub
 
 End Class

@@ -1,7 +1,5 @@
-Imports KinGUIIControls.KinGUII_Classes
 Imports System.Math
 Imports Settings
-Imports KinGUII.Kinetic
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmPathWay
     Inherits System.Windows.Forms.Form
