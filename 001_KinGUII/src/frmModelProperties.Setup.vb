@@ -17,10 +17,6 @@ Partial Public Class frmModelProperties
     Public Myparent As Boolean = False
 #End Region
 
-#Region "Special NMS"
-    Private test As Decimal = 0
-#End Region
-
 #Region "Constructors"
     ''' <summary>
     ''' Constructor, to display the compartent data

@@ -29,7 +29,7 @@ Partial Public Class frmPathWay
         Dim ResultArray2() As String = {}
         Dim ResultList As New List(Of String)
         Dim ParList As New List(Of String)
-        Dim FFList As New List(Of String)
+        Dim DisappearanceList As New List(Of String)
         With FileDialog
             .Reset()
             .Multiselect = False
@@ -60,21 +60,20 @@ Partial Public Class frmPathWay
                 ResultList.AddRange(ResultArray2)
                 ' This section ends at the first empty line; each row starts with the compartment
                 ' name and ends with the kinetic model name.
-                FFList = getChapter(ResultArray, "Estimated disappearance times:", 2, "")
-                Dim ff As String = ""
-                Dim destination As String = ""
-                Dim rValue As String = ""
+                DisappearanceList = getChapter(ResultArray, "Estimated disappearance times:", 2, "")
+                Dim CompName As String = ""
+                Dim ModelName As String = ""
                 Dim DepletionArray() As String = {}
-                Dim targetMetabolite As New KinGUIIControls.KinGUIICompartment
+                Dim targetParent As New KinGUIIControls.KinGUIICompartment
                 Dim myCompartments As IEnumerable(Of KinGUIIControls.KinGUIICompartment)
                 Dim targetCompartment As New KinGUIIControls.KinGUIICompartment
-                For Each Depletion In FFList
+                For Each Depletion In DisappearanceList
                     ResultArray2 = Depletion.Split({" "}, StringSplitOptions.RemoveEmptyEntries)
-                    ff = ResultArray2.First
-                    rValue = ResultArray2.Last
+                    CompName = ResultArray2.First
+                    ModelName = ResultArray2.Last
                     Try
                         myCompartments = From control In frmStart.Main.Controls.OfType(Of KinGUIIControls.KinGUIICompartment)() _
-                                    Where control.Connected AndAlso control.CompartmentName = ff Order By control.PathwayPosition Select control
+                                    Where control.Connected AndAlso control.CompartmentName = CompName Order By control.PathwayPosition Select control
 
                         ' Only a single connected compartment with that name sets
                         ' targetCompartment; any other row is skipped.
@@ -89,7 +88,7 @@ Partial Public Class frmPathWay
                     End Try
                     ' Keeps the parameter lines that contain the compartment name anywhere,
                     ' compared case-insensitively.
-                    DepletionArray = Filter(ResultList.ToArray, ff, True, CompareMethod.Text)
+                    DepletionArray = Filter(ResultList.ToArray, CompName, True, CompareMethod.Text)
                     If DepletionArray.Length = 0 Then
                         Continue For
                     Else
@@ -110,13 +109,12 @@ Partial Public Class frmPathWay
                                 Try
                                     myCompartments = From control In frmStart.Main.Controls.OfType(Of KinGUIIControls.KinGUIICompartment)() _
                                                 Where control.Connected AndAlso control.CompartmentName = substance Order By control.PathwayPosition Select control
-                                    targetMetabolite = New KinGUIIControls.KinGUIICompartment
-                                    targetMetabolite = myCompartments.First
+                                    targetParent = myCompartments.First
                                     ' Sets the fraction on every entry whose MetaboliteName equals
                                     ' the destination, not just the first.
-                                    For j = 0 To targetMetabolite.MetaboliteFFArray.Count - 1
-                                        If targetMetabolite.MetaboliteFFArray(j).MetaboliteName = destfound Then
-                                            targetMetabolite.MetaboliteFFArray(j).InitialValue = Double.Parse(iValue).ToString
+                                    For j = 0 To targetParent.MetaboliteFFArray.Count - 1
+                                        If targetParent.MetaboliteFFArray(j).MetaboliteName = destfound Then
+                                            targetParent.MetaboliteFFArray(j).InitialValue = Double.Parse(iValue).ToString
                                         End If
                                     Next
                                 Catch ex As Exception
@@ -127,13 +125,13 @@ Partial Public Class frmPathWay
                             Else
                                 ' Removing the compartment name leaves the parameter prefix, e.g.
                                 ' "k_parent 0.05" becomes "k_" with value "0.05".
-                                DEntry = Replace(DEntry, ff, "", 1, -1, CompareMethod.Text)
+                                DEntry = Replace(DEntry, CompName, "", 1, -1, CompareMethod.Text)
                                 ResultArray2 = DEntry.Split({" "}, StringSplitOptions.RemoveEmptyEntries)
                                 depl = ResultArray2.First
                                 iValue = ResultArray2(1)
                                 ' The model name from the disappearance table picks the parameter
                                 ' set; any other model name assigns nothing.
-                                Select Case rValue
+                                Select Case ModelName
                                     Case "SFO"
                                         With targetCompartment.Kinetic.SFO
                                             Select Case depl

@@ -22,9 +22,8 @@ Partial Public Class frmPathWay
 
         ' Check for MyRPath
         Dim AppDir As String = ""
-        Dim _string() As String = {}
+        Dim foundDirs() As String = {}
 
-        Dim fl As New FolderBrowserDialog
         Dim AppParentDir As String = ""
         Dim tmpList As New List(Of String)
 
@@ -46,15 +45,15 @@ Partial Public Class frmPathWay
                 Try
                     ' Clearing first means a failing GetDirectories leaves an empty array (Length
                     ' 0) and not an earlier result.
-                    _string = {}
-                    _string = IO.Directory.GetDirectories(AppParentDir)
-                    _string = _string.Where(Function(d) InStr(IO.Path.GetFileName(d), "WorkingDir") > 0).ToArray
+                    foundDirs = {}
+                    foundDirs = IO.Directory.GetDirectories(AppParentDir)
+                    foundDirs = foundDirs.Where(Function(d) InStr(IO.Path.GetFileName(d), "WorkingDir") > 0).ToArray
                 Catch ex As Exception
                 End Try
                 ' Only a single match is accepted. No match or several matches leave myWorkingDir
                 ' as it was, so the user has to set it.
-                If _string.Length = 1 Then
-                    My.Settings.myWorkingDir = _string.First
+                If foundDirs.Length = 1 Then
+                    My.Settings.myWorkingDir = foundDirs.First
                     tmpList.Add("'Working directory' set to " & My.Settings.myWorkingDir)
                 Else
                 End If
@@ -66,16 +65,16 @@ Partial Public Class frmPathWay
                 Try
                     ' This is cleared again so the WorkingDir matches from above can never be
                     ' taken as the R path when GetDirectories throws.
-                    _string = {}
-                    _string = IO.Directory.GetDirectories(AppParentDir)
+                    foundDirs = {}
+                    foundDirs = IO.Directory.GetDirectories(AppParentDir)
                     ' Only the folder name is matched, not the AppParentDir part of the path.
-                    _string = _string.Where(Function(d) InStr(IO.Path.GetFileName(d), "R-") > 0).ToArray
+                    foundDirs = foundDirs.Where(Function(d) InStr(IO.Path.GetFileName(d), "R-") > 0).ToArray
                 Catch ex As Exception
                 End Try
                 ' As above, exactly one "R-" folder must exist. With two R versions side by side,
                 ' nothing is set.
-                If _string.Length = 1 Then
-                    My.Settings.myRPath = _string.First
+                If foundDirs.Length = 1 Then
+                    My.Settings.myRPath = foundDirs.First
                     tmpList.Add("'R' installation directory' set to " & My.Settings.myRPath)
                 Else
                 End If
@@ -137,12 +136,12 @@ Partial Public Class frmPathWay
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub loadKinGUIIModel()
-        Dim saveAs As New OpenFileDialog
+        Dim openDialog As New OpenFileDialog
         Dim _filename As String = ""
         ' A new instance is made so that reading Settings below does not hit Nothing when loading
         ' throws.
         Dim _kinGUIIinfo As New KinGUIIControls.KinGUIIXMLInfo
-        With saveAs
+        With openDialog
             .Reset()
             .AutoUpgradeEnabled = True
             .RestoreDirectory = True
@@ -195,7 +194,7 @@ Partial Public Class frmPathWay
 
 
     Private Sub Compartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmpA0.Click, CmpA1.Click, CmpB1.Click, CmpC1.Click, CmpD1.Click, CmpA2.Click, CmpA3.Click, CmpB2.Click, CmpB3.Click, CmpC2.Click, CmpC3.Click, CmpD2.Click, CmpD3.Click
-        Dim _sender As New KinGUIIControls.KinGUIICompartment
+        Dim _sender As KinGUIIControls.KinGUIICompartment
         ' The handler is shared by all compartment controls. Adding a compartment means adding its
         ' Click to the Handles list.
         _sender = DirectCast(sender, KinGUIIControls.KinGUIICompartment)
@@ -268,15 +267,13 @@ Partial Public Class frmPathWay
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub tsmiSwitchView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSwitchView.Click
-        Dim _sender As New ToolStripMenuItem
+        Dim _sender As ToolStripMenuItem
 
         _sender = DirectCast(sender, ToolStripMenuItem)
 
-        Dim _text As String = _sender.Text
-
         ' The menu text is the only record of the current view. These literals must match the text
         ' set at design time, or the first click always takes the Else branch.
-        Select Case _text
+        Select Case _sender.Text
             Case "All compartments"
                 _sender.Text = "Used compartments only"
                 ' The label and the flag change together. Editing one without the other makes the

@@ -215,9 +215,8 @@ Public Class frmResidueData
     Public Sub processData(ByVal FileArray() As String)
 
         'Vars
-        Dim CDObjekt As ResidueData.CompartmentResidueData
-        Dim CResidArray() As String = New String() {}
-        Dim CCommentAray() As String = New String() {}
+        Dim CCompartmentNames() As String = New String() {}
+        Dim CDataArray() As String = New String() {}
         Dim TempArray() As String = New String() {}
         Dim InputDateTime As Double = 0
 
@@ -233,27 +232,27 @@ Public Class frmResidueData
         '1.-------------------------
         'get all comment line from array
         Console.WriteLine("parse data :" & ResidueData.FileName)
-        ' Without ReturnComments this returns the rows that are not comments, so CCommentAray
+        ' Without ReturnComments this returns the rows that are not comments, so CDataArray
         ' holds the header and data rows. The first remaining row is taken as the header.
-        CCommentAray = filterSourceArray(ResidueData.CommentString, FileArray)
+        CDataArray = filterSourceArray(ResidueData.CommentString, FileArray)
         ' The same rows, split the other way: every row containing an indicator is stored in the
         ' project settings as the comments.
         My.Forms.frmStart.Main.MySettings.ProjectSettings.Comments = filterSourceArray(ResidueData.CommentString, FileArray, True)
-        Console.WriteLine("array with " & CCommentAray?.Length & " rows")
+        Console.WriteLine("array with " & CDataArray?.Length & " rows")
 
-        If IsNothing(CCommentAray) Then
+        If IsNothing(CDataArray) Then
             Exit Sub
         Else
-            Console.WriteLine("Header :" & CCommentAray.First)
+            Console.WriteLine("Header :" & CDataArray.First)
 
             '2----------------------
             'check for compartments
-            CResidArray = checkHeader(CCommentAray.First, ResidueData.ValueDelimiter.ToCharArray)
+            CCompartmentNames = checkHeader(CDataArray.First, ResidueData.ValueDelimiter.ToCharArray)
 
-            Console.WriteLine("Compartments : " & CResidArray.Length)
+            Console.WriteLine("Compartments : " & CCompartmentNames.Length)
 
             'delete 1 row
-            CCommentAray = Filter(Source:=CCommentAray, Match:=CCommentAray.First, Include:=False, compare:=CompareMethod.Text)
+            CDataArray = Filter(Source:=CDataArray, Match:=CDataArray.First, Include:=False, compare:=CompareMethod.Text)
 
 
             '3 -----------------------
@@ -265,7 +264,7 @@ Public Class frmResidueData
             ' is therefore compartment index + 1.
             Me.dgvOvervievResidues.Columns.Add("Time", "Time")
 
-            For Each ComparmentText As String In CResidArray
+            For Each ComparmentText As String In CCompartmentNames
                 Console.WriteLine("Compartemnt :" & ComparmentText)
 
                 'add compartmentstructure;login of compartment naming and residue datafiles
@@ -278,7 +277,7 @@ Public Class frmResidueData
                     ' Only the column whose name equals the last header entry fills the remaining
                     ' width. Under Option Compare Text, an earlier name that matches it ignoring
                     ' case would fill too.
-                    If ComparmentText = CResidArray.Last Then
+                    If ComparmentText = CCompartmentNames.Last Then
                         .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                     Else
                         .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
@@ -287,7 +286,7 @@ Public Class frmResidueData
             Next
 
 
-            For Each StringRow As String In CCommentAray
+            For Each StringRow As String In CDataArray
                 'each row individual
                 Console.WriteLine("Row : " & StringRow)
 
@@ -300,14 +299,14 @@ Public Class frmResidueData
                     TempArray = StringRow.Split(New String() {Me.ResidueData.ValueDelimiter}, StringSplitOptions.RemoveEmptyEntries)
 
                     'check if all values are in line
-                    If TempArray.Length < CResidArray.Length + 1 Then
+                    If TempArray.Length < CCompartmentNames.Length + 1 Then
                         'complete line with 'NA'
 
                         'fill array with NA 
                         TempArray = StringRow.Split(New String() {Me.ResidueData.ValueDelimiter}, StringSplitOptions.None)
                         'IDIOT PROOF
 
-                        If MsgBox("Data is incomplete" & vbCrLf & "Header" & vbTab & ": Time" & vbTab & Join(CResidArray, Me.ResidueData.ValueDelimiter) & vbCrLf & "Data" & vbTab & ": " & Join(TempArray, Me.ResidueData.ValueDelimiter) & vbCrLf & vbCrLf & "Fill with 'NA'?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                        If MsgBox("Data is incomplete" & vbCrLf & "Header" & vbTab & ": Time" & vbTab & Join(CCompartmentNames, Me.ResidueData.ValueDelimiter) & vbCrLf & "Data" & vbTab & ": " & Join(TempArray, Me.ResidueData.ValueDelimiter) & vbCrLf & vbCrLf & "Fill with 'NA'?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                             ' This opens the data file with its associated program so the user can
                             ' correct it, then abandons the parse.
                             Process.Start(ResidueData.FileName)
@@ -320,14 +319,14 @@ Public Class frmResidueData
                             ' between delimiters becomes "NA". With a comma delimiter, "2,,5"
                             ' becomes {"2","NA","5"}. A row that simply has fewer delimiters is
                             ' padded to the header's columns first.
-                            If TempArray.Length < CResidArray.Length + 1 Then ReDim Preserve TempArray(CResidArray.Length)
+                            If TempArray.Length < CCompartmentNames.Length + 1 Then ReDim Preserve TempArray(CCompartmentNames.Length)
                             For Index As Integer = 0 To TempArray.Count - 1
                                 If TempArray(Index) = "" Then
                                     TempArray(Index) = "NA"
                                 End If
                             Next
 
-                            If MsgBox("Data is filled like this" & vbCrLf & "Header" & vbTab & ": Time" & vbTab & Join(CResidArray, Me.ResidueData.ValueDelimiter) & vbCrLf & "Data" & vbTab & ": " & Join(TempArray, Me.ResidueData.ValueDelimiter) & vbCrLf, MsgBoxStyle.OkCancel) <> MsgBoxResult.Ok Then
+                            If MsgBox("Data is filled like this" & vbCrLf & "Header" & vbTab & ": Time" & vbTab & Join(CCompartmentNames, Me.ResidueData.ValueDelimiter) & vbCrLf & "Data" & vbTab & ": " & Join(TempArray, Me.ResidueData.ValueDelimiter) & vbCrLf, MsgBoxStyle.OkCancel) <> MsgBoxResult.Ok Then
                                 'process with warning
 
                                 Process.Start(ResidueData.FileName)

@@ -66,7 +66,6 @@ Public Class frmSettings
     End Sub
 
     Private Sub PGridSettings_PropertyValueChanged(ByVal s As Object, ByVal e As System.Windows.Forms.PropertyValueChangedEventArgs) Handles PGridSettings.PropertyValueChanged
-        Dim s1 As String = e.ChangedItem.Label
         Dim mystr As String = e.ChangedItem.Label
         ' Cases must match the labels set in initSystemPaths; any other label changes nothing here
         ' but still triggers the save.
