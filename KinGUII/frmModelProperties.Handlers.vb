@@ -8,10 +8,6 @@ Imports System.Deployment.Application
 Partial Public Class frmModelProperties
     Inherits System.Windows.Forms.Form
 
-#Region ".... declaration of variables ...."
-
-#End Region
-
 #Region ".... assign init parameters in KinGUII to the tabs ...."
     ''' <summary>
     ''' Shows the HS model in the shared rows: M0 as the state variable, and kFast, kSlow and tb as

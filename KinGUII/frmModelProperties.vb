@@ -39,11 +39,4 @@ Partial Public Class frmModelProperties
     Friend WithEvents ckbKinPar02Fixed As System.Windows.Forms.CheckBox
     Friend WithEvents ckbKinPar01Fixed As System.Windows.Forms.CheckBox
     Friend WithEvents cbxTopmost As System.Windows.Forms.CheckBox
-
-#Region " Properites "
-
-#End Region
-#Region "Variables"
-
-#End Region
 End Class

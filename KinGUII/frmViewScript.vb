@@ -131,8 +131,7 @@ Public Class frmViewScript
 
         'Search for SFO container
         Dim FirstComp = compQuery.OfType(Of KinGUIIControls.KinGUIICompartment)() _
-                        .Where(Function(control) control.Comp_Parents.Length = 0) _
-                        .Select(Function(control) control)
+                        .Where(Function(control) control.Comp_Parents.Length = 0)
 
         ' When no compartment lacks parents, the lowest pathway position is taken as the start.
         ' More than one start is rejected.
@@ -541,8 +540,7 @@ Public Class frmViewScript
     ''' writing a batch file; a click on the menu item stops after the message.
     ''' </summary>
     Public Sub tsmiSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSaveScripts.Click
-        Dim fSet As New frmSettings
-        Dim sTempfolder As String = ""
+        Dim sScriptFile As String = ""
 
         Try
             If Not System.IO.Directory.Exists(frmStart.Main.MySettings.ProjectSettings.TrialPath) Then
@@ -557,25 +555,24 @@ Public Class frmViewScript
         RScripts = createRScriptMain()
         If IsNothing(RScripts) OrElse RScripts.Count = 0 Then Exit Sub
         For Each rscr As RScript In RScripts
-            sTempfolder = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, rscr.FileName & ".R")
+            sScriptFile = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, rscr.FileName & ".R")
             Try
                 ' An existing file of the same name is overwritten.
-                System.IO.File.WriteAllLines(sTempfolder, rscr.RScript.ToArray)
-                stlblViewScript.Text = sTempfolder
+                System.IO.File.WriteAllLines(sScriptFile, rscr.RScript.ToArray)
+                stlblViewScript.Text = sScriptFile
             Catch ex As Exception
-                MsgBox("Error writing script" & vbNewLine & sTempfolder & vbNewLine & ex.Message)
+                MsgBox("Error writing script" & vbNewLine & sScriptFile & vbNewLine & ex.Message)
                 If sender Is tsmiSaveScripts Then Exit Sub
                 Throw New ArgumentException
             End Try
         Next
-        stlblViewScript.Text = "Writing scripts OK! Path=" & System.IO.Path.GetDirectoryName(sTempfolder)
+        stlblViewScript.Text = "Writing scripts OK! Path=" & System.IO.Path.GetDirectoryName(sScriptFile)
     End Sub
 
 #Region "Copy to clipboard"
 
     Private Sub Copy2Clp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtfSFO.MouseDown, rtfHS.MouseDown, rtfFOMC.MouseDown, rtfDFOP.MouseDown
-        Dim rtf As New RichTextBox
-        rtf = sender
+        Dim rtf As RichTextBox = sender
         ' Only a right click copies, and the whole text of that tab goes to the clipboard.
         ' Clipboard failures are ignored.
         If CType(e, MouseEventArgs).Button = MouseButtons.Right Then
@@ -591,7 +588,7 @@ Public Class frmViewScript
 #End Region
 
     Private Sub tsmiSaveBatchFile_Click(sender As System.Object, e As System.EventArgs) Handles tsmiSaveBatchFile.Click
-        Dim sTempfolder As String = ""
+        Dim sBatchFile As String = ""
         Dim BatchScript As New List(Of String)
         Dim sRpath As String = ""
 
@@ -603,13 +600,13 @@ Public Class frmViewScript
             Exit Sub
         End Try
 
-        sTempfolder = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, "StartRScript.bat")
+        sBatchFile = IO.Path.Combine(frmStart.Main.MySettings.ProjectSettings.TrialPath, "StartRScript.bat")
         sRpath = IO.Path.Combine(My.Settings.myRPath, "bin\i386\Rscript.exe")
 
         ' Appending is offered only on DEVHOST machines and only when the batch file exists.
-        If IO.File.Exists(sTempfolder) And System.Environment.MachineName.ToUpper.StartsWith("DEVHOST") Then
-            If MsgBox("Append jobs to existing batch ?" & vbNewLine & Join(IO.File.ReadAllLines(sTempfolder), vbNewLine), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                BatchScript.AddRange(IO.File.ReadAllLines(sTempfolder))
+        If IO.File.Exists(sBatchFile) And System.Environment.MachineName.ToUpper.StartsWith("DEVHOST") Then
+            If MsgBox("Append jobs to existing batch ?" & vbNewLine & Join(IO.File.ReadAllLines(sBatchFile), vbNewLine), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                BatchScript.AddRange(IO.File.ReadAllLines(sBatchFile))
                 ' Drops the old last line, expected to be the Pause written below, so the file
                 ' keeps a single trailing Pause.
                 BatchScript.RemoveAt(BatchScript.Count - 1)
@@ -621,8 +618,8 @@ Public Class frmViewScript
             With BatchScript
                 ' cmd's cd does not switch drives, so the drive letter line comes first. It takes
                 ' the first character of the trial path, so a drive-letter path is expected.
-                .Add(sTempfolder.Substring(0, 1) + ":")
-                .Add("cd " + IO.Path.GetDirectoryName(sTempfolder))
+                .Add(sBatchFile.Substring(0, 1) + ":")
+                .Add("cd " + IO.Path.GetDirectoryName(sBatchFile))
                 ' Quoted because the R path and the file names may contain spaces.
                 .Add(Chr(34) & sRpath & Chr(34) & " " & Chr(34) & RScr.FileName & ".R" & Chr(34))
             End With
@@ -630,7 +627,7 @@ Public Class frmViewScript
         ' Keeps the console open to read the R output.
         BatchScript.Add("Pause")
         Try
-            System.IO.File.WriteAllLines(sTempfolder, BatchScript.ToArray)
+            System.IO.File.WriteAllLines(sBatchFile, BatchScript.ToArray)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
